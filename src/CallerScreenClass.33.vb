@@ -3,7 +3,6 @@ Imports System.Drawing.Printing
 Partial Public Class CallerScreenClass
     Inherits Form
 
-    Const FlashBoardBorderWidth As Int32 = 10
 
     ''' <summary>
     ''' Writes the game state as one pipe-separated line: session and game number, part, log

@@ -55,6 +55,7 @@ Module EnumsModule
         EdThompson
         Custom
         Other
+        ThreeInARowNumbersGoOnceOnCard
     End Enum
 
     Public Enum FlashBoardDimensions As Byte

@@ -104,6 +104,8 @@ Module GameModesModule
         YellowLineOnly = 21
         BlueLineOnly = 22
         WhiteLineOnly = 23
+        Multi_Jackpot_Quick_Zap = 32
+        Multi_No_Specific_Jackpot_Symbol_Quick_Zap = 33
     End Enum
 
     'Regular Game Type Name Strings:

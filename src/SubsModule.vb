@@ -70,7 +70,7 @@ Module SubsModule
         '
         Try
             If CallerIsLoaded = True Then
-                Dim CallerScreen As CallerScreenClass = AllCallerScreens.Item(0)
+                Dim CallerScreen As CallerScreenClass = AllCallerScreens(0)
                 ' No bytes are read here, so they stay in the port's input buffer. Only the first
                 ' caller screen receives remote presses.
                 CallerScreen.BeginInvoke(New ProcessButtonClicks(AddressOf CallerScreen.RemoteControlButtonClick))

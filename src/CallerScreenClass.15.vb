@@ -289,6 +289,7 @@ Partial Public Class CallerScreenClass
                     End If
 
                     Dim PrizeMoneyControl As Control = SessionManagerControlsCollection((SessionManagerGameNumber - 1) * 13 + 11)
+                    intNumberOfPatternsSelected = CountPatternsInSelectedGame(DirectCast(SessionManagerControlsCollection((SessionManagerGameNumber - 1) * 13 + 3), Control).Text)
                     If My.Settings.PrizeMoney_Enabled Then
                         ' Prize money is read only when enabled. It uses
                         ' intNumberOfPatternsSelected and the snowball text of this game.

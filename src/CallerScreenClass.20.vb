@@ -23,17 +23,17 @@ Partial Public Class CallerScreenClass
 
 					Case "CallANumber", "CallANumberFromBlower"
 
-						' Each game owns a block of ten entries in
+						' Each game owns a block of thirteen entries (one row) in
 						' SessionManagerControlsCollection, and offsets 2 to 8 pick this game's
-						' settings. For game 3 the base is (3*10)-10 = 20, so entries 22 to 28 are
+						' settings. For game 3 the base is (3*13)-13 = 26, so entries 28 to 34 are
 						' read.
-						Dim CallingControl As Control = DirectCast(SessionManagerControlsCollection(((SessionManagerGameNumber * 10) - 10) + 2), Control)
-						Dim SnowballMaxControl As Control = DirectCast(SessionManagerControlsCollection(((SessionManagerGameNumber * 10) - 10) + 3), Control)
-						Dim LowestSerialControl As Control = DirectCast(SessionManagerControlsCollection(((SessionManagerGameNumber * 10) - 10) + 4), Control)
-						Dim HighestSerialControl As Control = DirectCast(SessionManagerControlsCollection(((SessionManagerGameNumber * 10) - 10) + 5), Control)
-						Dim NumberOfNumbersPickedControl As Control = DirectCast(SessionManagerControlsCollection(((SessionManagerGameNumber * 10) - 10) + 6), Control)
-						Dim TicketChecksControl As Control = DirectCast(SessionManagerControlsCollection(((SessionManagerGameNumber * 10) - 10) + 7), Control)
-						Dim BingoTypeControl As Control = DirectCast(SessionManagerControlsCollection(((SessionManagerGameNumber * 10) - 10) + 8), Control)
+						Dim CallingControl As Control = DirectCast(SessionManagerControlsCollection(((SessionManagerGameNumber * 13) - 13) + 2), Control)
+						Dim SnowballMaxControl As Control = DirectCast(SessionManagerControlsCollection(((SessionManagerGameNumber * 13) - 13) + 3), Control)
+						Dim LowestSerialControl As Control = DirectCast(SessionManagerControlsCollection(((SessionManagerGameNumber * 13) - 13) + 4), Control)
+						Dim HighestSerialControl As Control = DirectCast(SessionManagerControlsCollection(((SessionManagerGameNumber * 13) - 13) + 5), Control)
+						Dim NumberOfNumbersPickedControl As Control = DirectCast(SessionManagerControlsCollection(((SessionManagerGameNumber * 13) - 13) + 6), Control)
+						Dim TicketChecksControl As Control = DirectCast(SessionManagerControlsCollection(((SessionManagerGameNumber * 13) - 13) + 7), Control)
+						Dim BingoTypeControl As Control = DirectCast(SessionManagerControlsCollection(((SessionManagerGameNumber * 13) - 13) + 8), Control)
 						Dim TodayDate As String
 
 						' The log file is created only on the first call of game 1. Every other

@@ -99,7 +99,7 @@ Partial Public Class CallerScreenClass
             ' row is left as it is.
             For i As Integer = 1 To MainForm.SessionManagerTableLayoutPanel.RowCount - 1 Step 1
                 'Unloading the form might just re-enable all of them
-                MainForm.SessionManagerTableLayoutPanel.GetControlFromPosition(FlashBoardBorderWidth, i - 1).Visible = True
+                MainForm.SessionManagerTableLayoutPanel.GetControlFromPosition(12, i - 1).Visible = True
                 MainForm.SessionManagerTableLayoutPanel.GetControlFromPosition(11, i - 1).Visible = True
             Next
 

@@ -1,16 +1,324 @@
+Imports System.IO
+
 ''' <summary>
 ''' The main window: the session manager, the options and layouts, and the buttons that start the
 ''' caller, the other windows and the remote control's port.
 ''' </summary>
 Public Class MainForm
 
+    Private Sub MainForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Try
+
+            Me.Icon = My.Resources.DalreLioIcon
+
+            ' The data folders live in the storage location, or in the user's documents until one
+            ' is chosen. Their users append "\" and a name, so none ends with a separator.
+            If My.Settings.StorageLocation = "" Then
+                PathToDalreLio = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\DalreLio"
+            Else
+                PathToDalreLio = My.Settings.StorageLocation
+            End If
+            PathToVoices = PathToDalreLio & "\Voices"
+            PathToRegularVoices = PathToVoices & "\Regular"
+            PathToQuickVoices = PathToVoices & "\Quick"
+            PathToLogs = PathToDalreLio & "\Logs"
+            PathToCache = PathToDalreLio & "\Cache"
+            PathToUsersTicketData = PathToDalreLio & "\Ticket Data"
+            PathToUsers90NumberTicketData = PathToUsersTicketData & "\90 Number"
+            PathToUsers80NumberTicketData = PathToUsersTicketData & "\80 Number"
+            PathToRegularLayoutData = PathToDalreLio & "\Layouts\Regular"
+            PathToQuickLayoutData = PathToDalreLio & "\Layouts\Quick"
+            For Each Folder As String In {PathToRegularVoices, PathToQuickVoices, PathToLogs, PathToCache, PathToUsers90NumberTicketData,
+                                          PathToUsers80NumberTicketData, PathToRegularLayoutData, PathToQuickLayoutData}
+                My.Computer.FileSystem.CreateDirectory(Folder)
+            Next
+
+            ' Item n of the bingo lingo is the phrase for number n, one line a number.
+            BingoLingoCollection.Clear()
+            For Each Phrase As String In File.ReadAllLines(Path.Combine(Application.StartupPath, "BingoLingo.txt"))
+                BingoLingoCollection.Add(Phrase)
+            Next
+
+            ' Each folder in a voices folder is one voice, holding 1.wav to 90.wav.
+            RegularVoicesToUse.Clear()
+            For Each VoiceFolder As String In Directory.GetDirectories(PathToRegularVoices)
+                RegularVoicesToUse.Add(Path.GetFileName(VoiceFolder))
+            Next
+            QuickVoicesToUse.Clear()
+            For Each VoiceFolder As String In Directory.GetDirectories(PathToQuickVoices)
+                QuickVoicesToUse.Add(Path.GetFileName(VoiceFolder))
+            Next
+
+            EnableControls(True)
+
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "MainForm_Load", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End Try
+    End Sub
+
+#Region "Session manager"
+
+    ''' <summary>
+    ''' Adds a game as a new row of 13 controls, being edited. The Add Game button leaves the
+    ''' buttons panel while any row is edited, so that fewer than 11 buttons there mean editing.
+    ''' </summary>
+    Private Sub AddGameButton_Click(sender As Object, e As EventArgs) Handles AddGameButton.Click
+        Try
+            AddSessionManagerRow({strRegular, str1RegularGame_Line2LinesFullHouse, My.Settings.strWhite, strNo, "", "", "", "", "",
+                                  String.Join(PrizeMoneyString_Separator, {"", "", "", ""})}, True)
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "AddGameButton_Click", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Cells holds columns 1 to 10 of the row: bingo type, game type, colour, snowball, snowball
+    ''' number, two serial ranges and the prize money.
+    ''' </summary>
+    Private Sub AddSessionManagerRow(Cells() As String, Editing As Boolean)
+        Dim Row As Integer = SessionManagerTableLayoutPanel.Controls.Count \ SessionManagerColumns
+        Dim RowControls As New List(Of Control)
+
+        RowControls.Add(New Label With {.Text = CStr(Row + 1), .AutoSize = True, .Anchor = AnchorStyles.Left})
+        Dim BingoTypeComboBox As New ComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList}
+        BingoTypeComboBox.Items.AddRange(BingoTypesArray)
+        Dim GameTypeComboBox As New ComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList}
+        AddHandler BingoTypeComboBox.SelectedIndexChanged, Sub()
+                                                               GameTypeComboBox.Items.Clear()
+                                                               If BingoTypeComboBox.Text = strQuick Then
+                                                                   GameTypeComboBox.Items.AddRange(arrQuickGameType_Strings)
+                                                               ElseIf BingoTypeComboBox.Text = strBackwards Then
+                                                                   GameTypeComboBox.Items.AddRange(arrBackwardsGameType_Strings)
+                                                               Else
+                                                                   GameTypeComboBox.Items.AddRange(arrRegularGameType_Strings)
+                                                               End If
+                                                               GameTypeComboBox.SelectedIndex = 0
+                                                           End Sub
+        BingoTypeComboBox.SelectedItem = Cells(0)
+        GameTypeComboBox.SelectedItem = Cells(1)
+        RowControls.Add(BingoTypeComboBox)
+        RowControls.Add(GameTypeComboBox)
+        Dim ColourComboBox As New ComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList}
+        ColourComboBox.Items.AddRange(TicketColoursStringArray)
+        ColourComboBox.SelectedItem = Cells(2)
+        RowControls.Add(ColourComboBox)
+        Dim SnowballComboBox As New ComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList}
+        SnowballComboBox.Items.AddRange({strYes, strNo})
+        SnowballComboBox.SelectedItem = Cells(3)
+        RowControls.Add(SnowballComboBox)
+        For Cell As Integer = 4 To 8
+            RowControls.Add(New TextBox With {.Text = Cells(Cell)})
+        Next
+        RowControls.Add(New TextBox With {.Name = "PrizeMoneyLabel" & CStr(Row + 1), .Text = Cells(9)})
+
+        Dim EditButton As New Button With {.AutoSize = True}
+        AddHandler EditButton.Click, AddressOf EditButton_Click
+        RowControls.Add(EditButton)
+        Dim RemoveButton As New Button With {.Text = strRemove, .AutoSize = True}
+        MainToolTip.SetToolTip(RemoveButton, strRemoveButtonToolTip)
+        AddHandler RemoveButton.Click, AddressOf RemoveButton_Click
+        RowControls.Add(RemoveButton)
+
+        ' The panel keeps one empty row after the games, so RowCount is the number of games plus one.
+        SessionManagerTableLayoutPanel.RowCount = Row + 2
+        For Column As Integer = 0 To SessionManagerColumns - 1
+            RowControls(Column).Dock = If(Column = 0, DockStyle.None, DockStyle.Fill)
+            SessionManagerTableLayoutPanel.Controls.Add(RowControls(Column), Column, Row)
+        Next
+        SetRowEditing(Row, Editing)
+        UpdateSessionManagerControlsCollection()
+    End Sub
+
+    Private Sub EditButton_Click(sender As Object, e As EventArgs)
+        Try
+            Dim Row As Integer = SessionManagerTableLayoutPanel.GetRow(DirectCast(sender, Control))
+            SetRowEditing(Row, DirectCast(sender, Control).Text = strEdit)
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "EditButton_Click", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End Try
+    End Sub
+
+    Private Sub SetRowEditing(Row As Integer, Editing As Boolean)
+        For Column As Integer = 1 To 10
+            SessionManagerTableLayoutPanel.GetControlFromPosition(Column, Row).Enabled = Editing
+        Next
+        Dim EditButton As Control = SessionManagerTableLayoutPanel.GetControlFromPosition(11, Row)
+        EditButton.Text = If(Editing, strDone, strEdit)
+        MainToolTip.SetToolTip(EditButton, If(Editing, strDoneButtonToolTip, strEditButtonToolTip))
+        ShowAddGameButton()
+    End Sub
+
+    ''' <summary>
+    ''' The Add Game button is in the buttons panel only while no row is being edited.
+    ''' </summary>
+    Private Sub ShowAddGameButton()
+        Dim AnyRowEditing As Boolean = False
+        For Row As Integer = 0 To SessionManagerTableLayoutPanel.Controls.Count \ SessionManagerColumns - 1
+            If SessionManagerTableLayoutPanel.GetControlFromPosition(11, Row).Text = strDone Then AnyRowEditing = True
+        Next
+        If AnyRowEditing Then
+            ButtonsTableLayoutPanel.Controls.Remove(AddGameButton)
+        ElseIf Not ButtonsTableLayoutPanel.Controls.Contains(AddGameButton) Then
+            ButtonsTableLayoutPanel.Controls.Add(AddGameButton, 0, 0)
+        End If
+    End Sub
+
+    Private Sub RemoveButton_Click(sender As Object, e As EventArgs)
+        Try
+            Dim RemovedRow As Integer = SessionManagerTableLayoutPanel.GetRow(DirectCast(sender, Control))
+            Dim Rows As Integer = SessionManagerTableLayoutPanel.Controls.Count \ SessionManagerColumns
+            For Column As Integer = 0 To SessionManagerColumns - 1
+                Dim RemovedControl As Control = SessionManagerTableLayoutPanel.GetControlFromPosition(Column, RemovedRow)
+                SessionManagerTableLayoutPanel.Controls.Remove(RemovedControl)
+                RemovedControl.Dispose()
+            Next
+            ' The rows below move up one and are numbered again.
+            For Row As Integer = RemovedRow + 1 To Rows - 1
+                For Column As Integer = 0 To SessionManagerColumns - 1
+                    SessionManagerTableLayoutPanel.SetRow(SessionManagerTableLayoutPanel.GetControlFromPosition(Column, Row), Row - 1)
+                Next
+                SessionManagerTableLayoutPanel.GetControlFromPosition(0, Row - 1).Text = CStr(Row)
+            Next
+            SessionManagerTableLayoutPanel.RowCount = Rows
+            ShowAddGameButton()
+            UpdateSessionManagerControlsCollection()
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "RemoveButton_Click", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' SessionManagerControlsCollection holds the panel's controls row by row, 13 a row, from 1.
+    ''' </summary>
+    Private Sub UpdateSessionManagerControlsCollection()
+        SessionManagerControlsCollection.Clear()
+        For Row As Integer = 0 To SessionManagerTableLayoutPanel.Controls.Count \ SessionManagerColumns - 1
+            For Column As Integer = 0 To SessionManagerColumns - 1
+                SessionManagerControlsCollection.Add(SessionManagerTableLayoutPanel.GetControlFromPosition(Column, Row))
+            Next
+        Next
+    End Sub
+
+#End Region
+
+#Region "Call Bingo"
+
+    Private Sub CallBingoButton_Click(sender As Object, e As EventArgs) Handles CallBingoButton.Click
+        Try
+            If SessionManagerTableLayoutPanel.Controls.Count = 0 Then
+                MessageBox.Show(strSessionManagerEmptyText, strSessionManagerEmptyCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Exit Sub
+            End If
+            If ButtonsTableLayoutPanel.Controls.Count < 11 Then
+                MessageBox.Show(strSessionManagerFinishEditingText, strSessionManagerFinishEditingCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Exit Sub
+            End If
+
+            SessionManagerGameNumber = 1
+            CacheGamePart = 1
+            CacheGameReset = False
+            StartTheCaller()
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "CallBingoButton_Click", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Sets up game SessionManagerGameNumber from its row, as the caller's Next Game does, then
+    ''' opens a caller screen on each monitor, the primary in slot 0.
+    ''' </summary>
+    Private Sub StartTheCaller()
+        Dim Row As Integer = SessionManagerGameNumber - 1
+        Dim RowText = Function(Column As Integer) SessionManagerTableLayoutPanel.GetControlFromPosition(Column, Row).Text
+
+        If RowText(1) = strRegular Or RowText(1) = strBackwards Then
+            My.Settings.PlayingRegularBingo = True
+            PathToVoicesChosen = PathToRegularVoices
+        Else
+            My.Settings.PlayingRegularBingo = False
+            PathToVoicesChosen = PathToQuickVoices
+        End If
+        SetGameTypeAndFirstPatternToPlay(RowText(2))
+        ColourBeingPlayed = RowText(3)
+        If RowText(4) = strYes Then
+            My.Settings.SnowballGame = True
+            If My.Settings.PlayingRegularBingo Then
+                My.Settings.RegularSnowballNumber = CDec(RowText(5))
+            Else
+                My.Settings.QuickSnowballNumber = CDec(RowText(5))
+            End If
+        Else
+            My.Settings.SnowballGame = False
+        End If
+        LowestSerialNumberInPlay = If(RowText(6) = "", 0, CInt(RowText(6)))
+        HighestSerialNumberInPlay = If(RowText(7) = "", 0, CInt(RowText(7)))
+        LowestSerialNumber2InPlay = If(RowText(8) = "", 0, CInt(RowText(8)))
+        HighestSerialNumber2InPlay = If(RowText(9) = "", 0, CInt(RowText(9)))
+        intNumberOfPatternsSelected = CountPatternsInSelectedGame(RowText(2))
+        If My.Settings.PrizeMoney_Enabled Then
+            GetPrizeMoneyStrings(RowText(10), intNumberOfPatternsSelected, RowText(4))
+        End If
+
+        SessionManagerNumberOfGames = SessionManagerTableLayoutPanel.Controls.Count \ SessionManagerColumns
+        CacheGameNumberString = CStr(SessionManagerGameNumber)
+        SessionManagerTableLayoutPanel.GetControlFromPosition(11, Row).Visible = False
+        SessionManagerTableLayoutPanel.GetControlFromPosition(12, Row).Visible = False
+
+        ' The cache line starts with the number of rows and columns 1 to 10 of every row.
+        CacheSessionManagerString = "|" & SessionManagerNumberOfGames & "|"
+        For CacheRow As Integer = 0 To SessionManagerNumberOfGames - 1
+            For Column As Integer = 1 To 10
+                CacheSessionManagerString &= SessionManagerTableLayoutPanel.GetControlFromPosition(Column, CacheRow).Text & "|"
+            Next
+        Next
+
+        ' The primary screen gets slot 0, which the nag screen, the remote and the ticket check use.
+        Dim Screens As List(Of Screen) = AllMyScreens.OrderBy(Function(s) If(s.Primary, 0, 1)).ToList()
+        ScreenCounter = 1
+        For ScreenNumber As Integer = 0 To Screens.Count - 1
+            AllCallerScreens(ScreenNumber) = New CallerScreenClass(Screens(ScreenNumber))
+            ScreenCounter += 1
+        Next
+        AddHandler AllCallerScreens(0).FormClosed, AddressOf PrimaryCaller_FormClosed
+
+        AllCallerScreens(0).ResetVariablesForNewGame()
+        AllCallerScreens(0).StartNewGame()
+        For Each CallerScreen As CallerScreenClass In AllCallerScreens
+            CallerScreen.Show()
+        Next
+        EnableControls(False)
+    End Sub
+
+    ''' <summary>
+    ''' Closing the primary caller closes the secondary ones.
+    ''' </summary>
+    Private Sub PrimaryCaller_FormClosed(sender As Object, e As FormClosedEventArgs)
+        Try
+            For Each CallerScreen As CallerScreenClass In AllCallerScreens
+                If CallerScreen IsNot sender AndAlso Not CallerScreen.IsDisposed Then CallerScreen.Close()
+            Next
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "PrimaryCaller_FormClosed", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' While the caller runs, the session, options and the buttons that start things are disabled;
+    ''' the scanners and the remote's port stay usable.
+    ''' </summary>
+    Public Sub EnableControls(ByVal Enable As Boolean)
+        For Each ControlToEnable As Control In New Control() {SessionTabPage, OptionsTabPage, LayoutsTabPage, AddGameButton, CallBingoButton,
+                                                               SetupWizardButton, WhatsNewButton, TopUpButton, FlyerSettings_Print_Button}
+            ControlToEnable.Enabled = Enable
+        Next
+    End Sub
+
+#End Region
+
     Public Sub UpdateMessage(ByVal message As String)
     End Sub
 
     Public Sub BarcodeDataReceived(ByVal code As String)
-    End Sub
-
-    Public Sub EnableControls(ByVal Enable As Boolean)
     End Sub
 
     Public Sub GetRegularBingoLayouts()

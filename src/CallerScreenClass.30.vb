@@ -107,7 +107,7 @@ Partial Public Class CallerScreenClass
             ' Launch the savefiledialog control
             If LayoutEditorSaveFileDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
                 If LayoutEditorSaveFileDialog.FileName <> "" Then
-                    Dim LayoutRawFileName() As String = Split(LayoutEditorSaveFileDialog.FileName, "\")
+                    Dim LayoutRawFileName() As String = Split(LayoutEditorSaveFileDialog.FileName.Replace("/", "\"), "\")
                     ' Folder and extension are dropped, for example "C:\Layouts\Hall.rbl" gives
                     ' "Hall". Only the text before the first dot is kept.
                     EditorLastFileNameUsed = Split(LayoutRawFileName(LayoutRawFileName.Length - 1), ".")(0)

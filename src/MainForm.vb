@@ -11,6 +11,16 @@ Public Class MainForm
 
             Me.Icon = My.Resources.DalreLioIcon
 
+            ' A new version's first start shows the welcome text first; its Quit ends the program.
+            If My.Settings.VersionNumber <> intVersionNumber Then
+                WelcomeForm.WelcomeRichTextBox.Text = My.Resources.DalreLioVersion810Welcome
+                WelcomeForm.ShowDialog()
+                If QuitNow Then
+                    Me.Close()
+                    Exit Sub
+                End If
+            End If
+
             ' The data folders live in the storage location, or in the user's documents until one
             ' is chosen. Their users append "\" and a name, so none ends with a separator.
             If My.Settings.StorageLocation = "" Then
@@ -49,6 +59,11 @@ Public Class MainForm
                 QuickVoicesToUse.Add(Path.GetFileName(VoiceFolder))
             Next
 
+            ShowOptions()
+            GetRegularBingoLayouts()
+            GetQuickBingoLayouts()
+            COMPortsComboBox.Items.AddRange(IO.Ports.SerialPort.GetPortNames())
+            CloseComPortsButton.Enabled = False
             EnableControls(True)
 
         Catch ex As Exception
@@ -311,23 +326,280 @@ Public Class MainForm
                                                                SetupWizardButton, WhatsNewButton, TopUpButton, FlyerSettings_Print_Button}
             ControlToEnable.Enabled = Enable
         Next
+        ResumeGameButton.Enabled = Enable AndAlso File.Exists(PathToCache & "\lastcache.lbc")
     End Sub
 
 #End Region
 
-    Public Sub UpdateMessage(ByVal message As String)
+#Region "Options and layouts"
+
+    ''' <summary>
+    ''' Each option shows its setting's value; the handlers below write it back when changed.
+    ''' </summary>
+    Private Sub ShowOptions()
+        UseBlowerCheckBox.Checked = My.Settings.UseBlower
+        HistoryRibbonCheckBox.Checked = My.Settings.ShowHistoryRibbon
+        Grid10x9RadioButton.Checked = (My.Settings.PrimaryScreen_RegularBingo_FlashBoardLayout = FlashBoardDimensions.TenByNine)
+        Grid15x6RadioButton.Checked = (My.Settings.PrimaryScreen_RegularBingo_FlashBoardLayout = FlashBoardDimensions.FifteenBySix)
+        Grid9x10RadioButton.Checked = (My.Settings.PrimaryScreen_RegularBingo_FlashBoardLayout = FlashBoardDimensions.NineByTen)
+        Grid6x15RadioButton.Checked = (My.Settings.PrimaryScreen_RegularBingo_FlashBoardLayout = FlashBoardDimensions.SixByFifteen)
+        SoftwarePrintedTickets_Regular_RadioButton.Checked = (My.Settings.TicketType_RegularBingo = TicketTypes.Software)
+        BelreVioTickets_Regular_RadioButton.Checked = (My.Settings.TicketType_RegularBingo = TicketTypes.EdThompson)
+        OtherTickets_Regular_RadioButton.Checked = (My.Settings.TicketType_RegularBingo = TicketTypes.Other)
+        OptionsPictureBox.BackColor = My.Settings.PrimaryScreen_Background_Colour
+        DualDisplayPictureBox.BackColor = My.Settings.SecondaryScreen_Background_Colour
     End Sub
 
-    Public Sub BarcodeDataReceived(ByVal code As String)
+    Private Sub UseBlowerCheckBox_CheckedChanged(sender As Object, e As EventArgs) Handles UseBlowerCheckBox.CheckedChanged
+        My.Settings.UseBlower = UseBlowerCheckBox.Checked
+    End Sub
+
+    Private Sub HistoryRibbonCheckBox_CheckedChanged(sender As Object, e As EventArgs) Handles HistoryRibbonCheckBox.CheckedChanged
+        My.Settings.ShowHistoryRibbon = HistoryRibbonCheckBox.Checked
+    End Sub
+
+    Private Sub GridRadioButtons_CheckedChanged(sender As Object, e As EventArgs) Handles Grid10x9RadioButton.CheckedChanged, Grid15x6RadioButton.CheckedChanged,
+                                                                                         Grid9x10RadioButton.CheckedChanged, Grid6x15RadioButton.CheckedChanged
+        If Grid10x9RadioButton.Checked Then My.Settings.PrimaryScreen_RegularBingo_FlashBoardLayout = FlashBoardDimensions.TenByNine
+        If Grid15x6RadioButton.Checked Then My.Settings.PrimaryScreen_RegularBingo_FlashBoardLayout = FlashBoardDimensions.FifteenBySix
+        If Grid9x10RadioButton.Checked Then My.Settings.PrimaryScreen_RegularBingo_FlashBoardLayout = FlashBoardDimensions.NineByTen
+        If Grid6x15RadioButton.Checked Then My.Settings.PrimaryScreen_RegularBingo_FlashBoardLayout = FlashBoardDimensions.SixByFifteen
+    End Sub
+
+    Private Sub TicketsRadioButtons_CheckedChanged(sender As Object, e As EventArgs) Handles SoftwarePrintedTickets_Regular_RadioButton.CheckedChanged,
+                                                                                            BelreVioTickets_Regular_RadioButton.CheckedChanged, OtherTickets_Regular_RadioButton.CheckedChanged
+        If SoftwarePrintedTickets_Regular_RadioButton.Checked Then My.Settings.TicketType_RegularBingo = TicketTypes.Software
+        If BelreVioTickets_Regular_RadioButton.Checked Then My.Settings.TicketType_RegularBingo = TicketTypes.EdThompson
+        If OtherTickets_Regular_RadioButton.Checked Then My.Settings.TicketType_RegularBingo = TicketTypes.Other
     End Sub
 
     Public Sub GetRegularBingoLayouts()
+        GetLayouts(RegularLayoutsPanel, DefaultRegularBingoLayoutName, PathToRegularLayoutData, "*.rbl",
+                   My.Settings.UseRegularDefaultLayout, My.Settings.LastUsedRegularLayout)
     End Sub
 
     Public Sub GetQuickBingoLayouts()
+        GetLayouts(QuickLayoutsPanel, DefaultQuickBingoLayoutName, PathToQuickLayoutData, "*.qbl",
+                   My.Settings.UseQuickDefaultLayout, My.Settings.LastUsedQuickLayout)
     End Sub
 
-    Public Sub FlyerSettings_Print_Button_Click(sender As Object, e As EventArgs) Handles FlyerSettings_Print_Button.Click
+    ''' <summary>
+    ''' Fills a layouts panel with the default layout's radio button and one named after each
+    ''' layout file, then checks the one in use.
+    ''' </summary>
+    Private Sub GetLayouts(LayoutsPanel As Panel, DefaultName As String, LayoutFolder As String, FilePattern As String,
+                           UseDefaultLayout As Boolean, LastUsedLayout As String)
+        For Each OldButton As Control In LayoutsPanel.Controls.Cast(Of Control).ToArray()
+            OldButton.Dispose()
+        Next
+        LayoutsPanel.Controls.Add(New RadioButton With {.Name = DefaultName, .Text = "Default layout", .AutoSize = True})
+        For Each LayoutFile As String In Directory.GetFiles(LayoutFolder, FilePattern)
+            LayoutsPanel.Controls.Add(New RadioButton With {.Name = Path.GetFileName(LayoutFile), .Text = Path.GetFileNameWithoutExtension(LayoutFile),
+                                                            .Tag = LayoutFile, .AutoSize = True})
+        Next
+        For Each LayoutButton As RadioButton In LayoutsPanel.Controls
+            AddHandler LayoutButton.CheckedChanged, AddressOf LayoutRadioButton_CheckedChanged
+        Next
+        If UseDefaultLayout OrElse Not LayoutsPanel.Controls.ContainsKey(LastUsedLayout) Then
+            DirectCast(LayoutsPanel.Controls(DefaultName), RadioButton).Checked = True
+        Else
+            DirectCast(LayoutsPanel.Controls(LastUsedLayout), RadioButton).Checked = True
+        End If
     End Sub
+
+    ''' <summary>
+    ''' A layout file holds one block a screen, each ended by "##" and a line break.
+    ''' </summary>
+    Private Sub LayoutRadioButton_CheckedChanged(sender As Object, e As EventArgs)
+        Try
+            Dim LayoutButton As RadioButton = DirectCast(sender, RadioButton)
+            If Not LayoutButton.Checked Then Exit Sub
+            Dim Regular As Boolean = LayoutButton.Parent Is RegularLayoutsPanel
+            If LayoutButton.Tag Is Nothing Then
+                If Regular Then My.Settings.UseRegularDefaultLayout = True Else My.Settings.UseQuickDefaultLayout = True
+            ElseIf Regular Then
+                Regular_CustomLayoutData_Array = Split(File.ReadAllText(CStr(LayoutButton.Tag)), "##" & vbCrLf)
+                My.Settings.LastUsedRegularLayout = LayoutButton.Name
+                My.Settings.UseRegularDefaultLayout = False
+            Else
+                Quick_CustomLayoutData_Array = Split(File.ReadAllText(CStr(LayoutButton.Tag)), "##" & vbCrLf)
+                My.Settings.LastUsedQuickLayout = LayoutButton.Name
+                My.Settings.UseQuickDefaultLayout = False
+            End If
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "LayoutRadioButton_CheckedChanged", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End Try
+    End Sub
+
+#End Region
+
+#Region "Other windows and the flyer"
+
+    Private Sub SetupWizardButton_Click(sender As Object, e As EventArgs) Handles SetupWizardButton.Click
+        ' The wizard's Exit shows the tab control again.
+        MainTabControl.Visible = False
+        SetupWizard.Show()
+    End Sub
+
+    Private Sub WhatsNewButton_Click(sender As Object, e As EventArgs) Handles WhatsNewButton.Click
+        WhatsNew.ShowDialog()
+    End Sub
+
+    Private Sub TopUpButton_Click(sender As Object, e As EventArgs) Handles TopUpButton.Click
+        TopUpForm.ShowDialog()
+    End Sub
+
+    Private FlyerFirstSerialNumber As Integer
+    Private Const FlyerTickets As Integer = 6
+
+    ''' <summary>
+    ''' Prints one flyer: a page of software-printed 90-number tickets, from the serial number after
+    ''' the last one printed.
+    ''' </summary>
+    Public Sub FlyerSettings_Print_Button_Click(sender As Object, e As EventArgs) Handles FlyerSettings_Print_Button.Click
+        Try
+            FlyerFirstSerialNumber = CInt((My.Settings.NumberOfRegularTicketsPrintedCounter - 1) Mod Software90HighNum) + 1
+            Using Flyer As New Printing.PrintDocument
+                Flyer.DocumentName = "DalreLio flyer"
+                AddHandler Flyer.PrintPage, AddressOf Flyer_PrintPage
+                Flyer.Print()
+            End Using
+            My.Settings.NumberOfRegularTicketsPrintedCounter += FlyerTickets
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "FlyerSettings_Print_Button_Click", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' A record of RegularData_30000Tickets is 60 characters: one skipped, the five-digit serial,
+    ''' then the top, middle and bottom rows, 9 cells of 2 digits each, "00" for an empty cell.
+    ''' </summary>
+    Public Sub Flyer_PrintPage(sender As Object, e As Printing.PrintPageEventArgs)
+        Dim TicketData As String = My.Resources.RegularData_30000Tickets
+        Dim CellWidth As Single = (e.MarginBounds.Width - 1) / 9.0F
+        Dim CellHeight As Single = CellWidth * 0.8F
+        Dim TicketTop As Single = e.MarginBounds.Top
+        Using NumberFont As New Font("Arial", CellHeight * 0.45F, FontStyle.Bold, GraphicsUnit.Pixel),
+              SerialFont As New Font("Arial", CellHeight * 0.3F, FontStyle.Regular, GraphicsUnit.Pixel),
+              Centred As New StringFormat With {.Alignment = StringAlignment.Center, .LineAlignment = StringAlignment.Center}
+            For Ticket As Integer = 0 To FlyerTickets - 1
+                Dim Serial As Integer = (FlyerFirstSerialNumber - 1 + Ticket) Mod Software90HighNum + 1
+                Dim Record As String = TicketData.Substring((Serial - 1) * 60, 60)
+                e.Graphics.DrawString("S/N " & Record.Substring(1, 5), SerialFont, Brushes.Black, e.MarginBounds.Left, TicketTop)
+                TicketTop += CellHeight * 0.4F
+                For Row As Integer = 0 To 2
+                    For Column As Integer = 0 To 8
+                        Dim Cell As New RectangleF(e.MarginBounds.Left + Column * CellWidth, TicketTop + Row * CellHeight, CellWidth, CellHeight)
+                        e.Graphics.DrawRectangle(Pens.Black, Cell.X, Cell.Y, Cell.Width, Cell.Height)
+                        Dim Number As String = Record.Substring(6 + (Row * 9 + Column) * 2, 2)
+                        If Number <> "00" Then e.Graphics.DrawString(CStr(CInt(Number)), NumberFont, Brushes.Black, Cell, Centred)
+                    Next
+                Next
+                TicketTop += CellHeight * 3.3F
+            Next
+        End Using
+        e.HasMorePages = False
+    End Sub
+
+#End Region
+
+#Region "Scanners and the remote control"
+
+    Private Sub CameraScannerButton_Click(sender As Object, e As EventArgs) Handles CameraScannerButton.Click
+        ScanWindow.Show()
+    End Sub
+
+    Private Sub HandheldScannerButton_Click(sender As Object, e As EventArgs) Handles HandheldScannerButton.Click
+        HandheldScannerForm.Show()
+    End Sub
+
+    ''' <summary>
+    ''' A scanned ticket's serial number is checked while the primary caller checks a claim. A
+    ''' flyer's EAN-13 holds it in the five digits before the check digit; ZXing reads an EAN-13
+    ''' that starts with 0 as a 12-digit UPC-A. Any other code ends with it.
+    ''' </summary>
+    Public Sub BarcodeDataReceived(ByVal code As String)
+        Try
+            Dim PrimaryCaller As CallerScreenClass = AllCallerScreens(0)
+            If CallerIsLoaded AndAlso PrimaryCaller IsNot Nothing AndAlso PrimaryCaller.SerialNoInputPanel.Visible Then
+                If code.Length = FlyerBarcodeLength - 1 AndAlso code.All(AddressOf Char.IsDigit) Then code = "0" & code
+                If code.Length = FlyerBarcodeLength AndAlso code.All(AddressOf Char.IsDigit) Then
+                    PrimaryCaller.SerialNoInputTextbox.Text = code.Substring(FlyerBarcodeLength - 6, 5)
+                Else
+                    PrimaryCaller.SerialNoInputTextbox.Text = Strings.Right(code, 5)
+                End If
+                PrimaryCaller.CheckSNButton.PerformClick()
+            Else
+                UpdateMessage("Barcode " & code & " received, but no claim is being checked.")
+            End If
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "BarcodeDataReceived", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End Try
+    End Sub
+
+    Public Sub UpdateMessage(ByVal message As String)
+        BluetoothLogTextBox.AppendText(message & vbCrLf)
+    End Sub
+
+    Private Sub COMPortsComboBox_DropDown(sender As Object, e As EventArgs) Handles COMPortsComboBox.DropDown
+        COMPortsComboBox.Items.Clear()
+        COMPortsComboBox.Items.AddRange(IO.Ports.SerialPort.GetPortNames())
+    End Sub
+
+    Private Sub OpenComPortsButton_Click(sender As Object, e As EventArgs) Handles OpenComPortsButton.Click
+        Try
+            BlueToothSerialPort.PortName = COMPortsComboBox.Text
+            BlueToothSerialPort.Open()
+            OpenComPortsButton.Enabled = False
+            CloseComPortsButton.Enabled = True
+            UpdateMessage(COMPortsComboBox.Text & " connected.")
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "OpenComPortsButton_Click", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End Try
+    End Sub
+
+    Private Sub CloseComPortsButton_Click(sender As Object, e As EventArgs) Handles CloseComPortsButton.Click
+        Try
+            BlueToothSerialPort.Close()
+            OpenComPortsButton.Enabled = True
+            CloseComPortsButton.Enabled = False
+            UpdateMessage(COMPortsComboBox.Text & " disconnected.")
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "CloseComPortsButton_Click", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End Try
+    End Sub
+
+#End Region
+
+#Region "Resume the last game"
+
+    ''' <summary>
+    ''' The cache line is "|R|", the R session rows' columns 1 to 10, then the game number, game
+    ''' part, log pointer, called, stopped and winning numbers, total called and log file name.
+    ''' </summary>
+    Private Sub ResumeGameButton_Click(sender As Object, e As EventArgs) Handles ResumeGameButton.Click
+        Try
+            CacheData = Split(File.ReadAllText(PathToCache & "\lastcache.lbc"), "|")
+            Dim Rows As Integer = CInt(CacheData(1))
+            For Each OldControl As Control In SessionManagerTableLayoutPanel.Controls.Cast(Of Control).ToArray()
+                OldControl.Dispose()
+            Next
+            For Row As Integer = 0 To Rows - 1
+                Dim Cells(9) As String
+                Array.Copy(CacheData, 2 + Row * 10, Cells, 0, 10)
+                AddSessionManagerRow(Cells, False)
+            Next
+            CacheGameNumberString = CacheData(Rows * 10 + 2)
+            CacheGamePart = CByte(CacheData(Rows * 10 + 3))
+            CacheNumbersCalledLogPointer = CByte(CacheData(Rows * 10 + 4))
+            CacheGameReset = True
+            SessionManagerGameNumber = CInt(CacheGameNumberString)
+            StartTheCaller()
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "ResumeGameButton_Click", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End Try
+    End Sub
+
+#End Region
 
 End Class

@@ -550,6 +550,7 @@ Public Class MainForm
         Try
             BlueToothSerialPort.PortName = COMPortsComboBox.Text
             BlueToothSerialPort.Open()
+            SerialPortDataReceived.Watch(BlueToothSerialPort, AddressOf Bluetooth_DataReceived)
             OpenComPortsButton.Enabled = False
             CloseComPortsButton.Enabled = True
             UpdateMessage(COMPortsComboBox.Text & " connected.")

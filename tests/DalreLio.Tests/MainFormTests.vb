@@ -1,16 +1,14 @@
-Imports DalreLio
-
 <Collection("UI")>
 Public Class MainFormTests
 
     <Fact>
     Public Sub MainFormOpens()
         UiThread.Run(Sub()
-                         Dim form = DalreLio.My.MyProject.Forms.MainForm
-                         form.Show()
+                         Dim Form = Session.Main()
                          UiThread.Wait(200)
-                         Assert.True(form.Visible)
-                         Assert.Equal("MainForm", form.Name)
+                         Assert.True(Form.Visible)
+                         Assert.Equal("MainForm", Form.Name)
+                         Assert.Equal(11, Form.ButtonsTableLayoutPanel.Controls.Count)
                      End Sub)
     End Sub
 

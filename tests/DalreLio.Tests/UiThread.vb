@@ -2,7 +2,7 @@ Imports System.Threading
 
 ' Runs test code on one Windows Forms thread with a message loop, as the program runs it,
 ' and closes any message box that the code shows, keeping its caption for the test to read.
-Public Module UiThread
+Friend Module UiThread
 
     Private Pump As Control
     Public ReadOnly MessageBoxCaptions As New List(Of String)

@@ -368,7 +368,7 @@ Partial Class MainForm
         Me.AddGameButton.Dock = System.Windows.Forms.DockStyle.Fill
         Me.AddGameButton.UseVisualStyleBackColor = True
         Me.AddGameButton.Name = "AddGameButton"
-        Me.ButtonsTableLayoutPanel.Controls.Add(Me.AddGameButton)
+        Me.ButtonsTableLayoutPanel.Controls.Add(Me.AddGameButton, 0, 0)
         Me.ButtonsTableLayoutPanel.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 9.09!))
         '
         'CallBingoButton
@@ -378,7 +378,7 @@ Partial Class MainForm
         Me.CallBingoButton.Dock = System.Windows.Forms.DockStyle.Fill
         Me.CallBingoButton.UseVisualStyleBackColor = True
         Me.CallBingoButton.Name = "CallBingoButton"
-        Me.ButtonsTableLayoutPanel.Controls.Add(Me.CallBingoButton)
+        Me.ButtonsTableLayoutPanel.Controls.Add(Me.CallBingoButton, 1, 0)
         Me.ButtonsTableLayoutPanel.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 9.09!))
         '
         'ResumeGameButton
@@ -388,7 +388,7 @@ Partial Class MainForm
         Me.ResumeGameButton.Dock = System.Windows.Forms.DockStyle.Fill
         Me.ResumeGameButton.UseVisualStyleBackColor = True
         Me.ResumeGameButton.Name = "ResumeGameButton"
-        Me.ButtonsTableLayoutPanel.Controls.Add(Me.ResumeGameButton)
+        Me.ButtonsTableLayoutPanel.Controls.Add(Me.ResumeGameButton, 2, 0)
         Me.ButtonsTableLayoutPanel.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 9.09!))
         '
         'SetupWizardButton
@@ -398,7 +398,7 @@ Partial Class MainForm
         Me.SetupWizardButton.Dock = System.Windows.Forms.DockStyle.Fill
         Me.SetupWizardButton.UseVisualStyleBackColor = True
         Me.SetupWizardButton.Name = "SetupWizardButton"
-        Me.ButtonsTableLayoutPanel.Controls.Add(Me.SetupWizardButton)
+        Me.ButtonsTableLayoutPanel.Controls.Add(Me.SetupWizardButton, 3, 0)
         Me.ButtonsTableLayoutPanel.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 9.09!))
         '
         'WhatsNewButton
@@ -408,7 +408,7 @@ Partial Class MainForm
         Me.WhatsNewButton.Dock = System.Windows.Forms.DockStyle.Fill
         Me.WhatsNewButton.UseVisualStyleBackColor = True
         Me.WhatsNewButton.Name = "WhatsNewButton"
-        Me.ButtonsTableLayoutPanel.Controls.Add(Me.WhatsNewButton)
+        Me.ButtonsTableLayoutPanel.Controls.Add(Me.WhatsNewButton, 4, 0)
         Me.ButtonsTableLayoutPanel.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 9.09!))
         '
         'TopUpButton
@@ -418,7 +418,7 @@ Partial Class MainForm
         Me.TopUpButton.Dock = System.Windows.Forms.DockStyle.Fill
         Me.TopUpButton.UseVisualStyleBackColor = True
         Me.TopUpButton.Name = "TopUpButton"
-        Me.ButtonsTableLayoutPanel.Controls.Add(Me.TopUpButton)
+        Me.ButtonsTableLayoutPanel.Controls.Add(Me.TopUpButton, 5, 0)
         Me.ButtonsTableLayoutPanel.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 9.09!))
         '
         'FlyerSettings_Print_Button
@@ -428,7 +428,7 @@ Partial Class MainForm
         Me.FlyerSettings_Print_Button.Dock = System.Windows.Forms.DockStyle.Fill
         Me.FlyerSettings_Print_Button.UseVisualStyleBackColor = True
         Me.FlyerSettings_Print_Button.Name = "FlyerSettings_Print_Button"
-        Me.ButtonsTableLayoutPanel.Controls.Add(Me.FlyerSettings_Print_Button)
+        Me.ButtonsTableLayoutPanel.Controls.Add(Me.FlyerSettings_Print_Button, 6, 0)
         Me.ButtonsTableLayoutPanel.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 9.09!))
         '
         'CameraScannerButton
@@ -438,7 +438,7 @@ Partial Class MainForm
         Me.CameraScannerButton.Dock = System.Windows.Forms.DockStyle.Fill
         Me.CameraScannerButton.UseVisualStyleBackColor = True
         Me.CameraScannerButton.Name = "CameraScannerButton"
-        Me.ButtonsTableLayoutPanel.Controls.Add(Me.CameraScannerButton)
+        Me.ButtonsTableLayoutPanel.Controls.Add(Me.CameraScannerButton, 7, 0)
         Me.ButtonsTableLayoutPanel.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 9.09!))
         '
         'HandheldScannerButton
@@ -448,7 +448,7 @@ Partial Class MainForm
         Me.HandheldScannerButton.Dock = System.Windows.Forms.DockStyle.Fill
         Me.HandheldScannerButton.UseVisualStyleBackColor = True
         Me.HandheldScannerButton.Name = "HandheldScannerButton"
-        Me.ButtonsTableLayoutPanel.Controls.Add(Me.HandheldScannerButton)
+        Me.ButtonsTableLayoutPanel.Controls.Add(Me.HandheldScannerButton, 8, 0)
         Me.ButtonsTableLayoutPanel.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 9.09!))
         '
         'OpenComPortsButton
@@ -458,7 +458,7 @@ Partial Class MainForm
         Me.OpenComPortsButton.Dock = System.Windows.Forms.DockStyle.Fill
         Me.OpenComPortsButton.UseVisualStyleBackColor = True
         Me.OpenComPortsButton.Name = "OpenComPortsButton"
-        Me.ButtonsTableLayoutPanel.Controls.Add(Me.OpenComPortsButton)
+        Me.ButtonsTableLayoutPanel.Controls.Add(Me.OpenComPortsButton, 9, 0)
         Me.ButtonsTableLayoutPanel.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 9.09!))
         '
         'CloseComPortsButton
@@ -468,7 +468,7 @@ Partial Class MainForm
         Me.CloseComPortsButton.Dock = System.Windows.Forms.DockStyle.Fill
         Me.CloseComPortsButton.UseVisualStyleBackColor = True
         Me.CloseComPortsButton.Name = "CloseComPortsButton"
-        Me.ButtonsTableLayoutPanel.Controls.Add(Me.CloseComPortsButton)
+        Me.ButtonsTableLayoutPanel.Controls.Add(Me.CloseComPortsButton, 10, 0)
         '
         'MainForm
         '

@@ -137,7 +137,7 @@ Public Class MainForm
         ' The panel keeps one empty row after the games, so RowCount is the number of games plus one.
         SessionManagerTableLayoutPanel.RowCount = Row + 2
         For Column As Integer = 0 To SessionManagerColumns - 1
-            RowControls(Column).Dock = If(Column = 0, DockStyle.None, DockStyle.Fill)
+            RowControls(Column).Dock = If(Column = 0 Or Column > 10, DockStyle.None, DockStyle.Fill)
             SessionManagerTableLayoutPanel.Controls.Add(RowControls(Column), Column, Row)
         Next
         SetRowEditing(Row, Editing)

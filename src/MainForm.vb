@@ -45,7 +45,7 @@ Public Class MainForm
 
             ' Item n of the bingo lingo is the phrase for number n, one line a number.
             BingoLingoCollection.Clear()
-            For Each Phrase As String In File.ReadAllLines(Path.Combine(Application.StartupPath, "BingoLingo.txt"))
+            For Each Phrase As String In File.ReadAllLines(Path.Combine(Path.GetDirectoryName(GetType(MainForm).Assembly.Location), "BingoLingo.txt"))
                 BingoLingoCollection.Add(Phrase)
             Next
 
@@ -476,20 +476,23 @@ Public Class MainForm
     ''' </summary>
     Public Sub Flyer_PrintPage(sender As Object, e As Printing.PrintPageEventArgs)
         Dim TicketData As String = My.Resources.RegularData_30000Tickets
-        Dim CellWidth As Single = (e.MarginBounds.Width - 1) / 9.0F
-        Dim CellHeight As Single = CellWidth * 0.8F
-        Dim TicketTop As Single = e.MarginBounds.Top
-        Using NumberFont As New Font("Arial", CellHeight * 0.45F, FontStyle.Bold, GraphicsUnit.Pixel),
-              SerialFont As New Font("Arial", CellHeight * 0.3F, FontStyle.Regular, GraphicsUnit.Pixel),
+        ' The page is drawn in points; its margins are given in hundredths of an inch.
+        e.Graphics.PageUnit = GraphicsUnit.Point
+        Dim Page As New RectangleF(e.MarginBounds.Left * 0.72F, e.MarginBounds.Top * 0.72F, e.MarginBounds.Width * 0.72F, e.MarginBounds.Height * 0.72F)
+        Dim CellWidth As Single = (Page.Width - 1) / 9.0F
+        Dim CellHeight As Single = Math.Min(CellWidth * 0.8F, Page.Height / (FlyerTickets * 3.7F))
+        Dim TicketTop As Single = Page.Top
+        Using NumberFont As New Font("Arial", CellHeight * 0.45F, FontStyle.Bold, GraphicsUnit.Point),
+              SerialFont As New Font("Arial", CellHeight * 0.3F, FontStyle.Regular, GraphicsUnit.Point),
               Centred As New StringFormat With {.Alignment = StringAlignment.Center, .LineAlignment = StringAlignment.Center}
             For Ticket As Integer = 0 To FlyerTickets - 1
                 Dim Serial As Integer = (FlyerFirstSerialNumber - 1 + Ticket) Mod Software90HighNum + 1
                 Dim Record As String = TicketData.Substring((Serial - 1) * 60, 60)
-                e.Graphics.DrawString("S/N " & Record.Substring(1, 5), SerialFont, Brushes.Black, e.MarginBounds.Left, TicketTop)
+                e.Graphics.DrawString("S/N " & Record.Substring(1, 5), SerialFont, Brushes.Black, Page.Left, TicketTop)
                 TicketTop += CellHeight * 0.4F
                 For Row As Integer = 0 To 2
                     For Column As Integer = 0 To 8
-                        Dim Cell As New RectangleF(e.MarginBounds.Left + Column * CellWidth, TicketTop + Row * CellHeight, CellWidth, CellHeight)
+                        Dim Cell As New RectangleF(Page.Left + Column * CellWidth, TicketTop + Row * CellHeight, CellWidth, CellHeight)
                         e.Graphics.DrawRectangle(Pens.Black, Cell.X, Cell.Y, Cell.Width, Cell.Height)
                         Dim Number As String = Record.Substring(6 + (Row * 9 + Column) * 2, 2)
                         If Number <> "00" Then e.Graphics.DrawString(CStr(CInt(Number)), NumberFont, Brushes.Black, Cell, Centred)

@@ -1,7 +1,8 @@
 Imports System.Threading
 
 ' Runs test code on one Windows Forms thread with a message loop, as the program runs it,
-' and closes any message box that the code shows, keeping its caption for the test to read.
+' closes any message box that the code shows, keeping its caption for the test to read, and
+' accepts any file dialog with the name that the code offers.
 Friend Module UiThread
 
     Private Pump As Control
@@ -41,6 +42,8 @@ Friend Module UiThread
             If f.GetType().Name = "MessageBoxForm" Then
                 MessageBoxCaptions.Add(f.Text)
                 f.Close()
+            ElseIf f.GetType().Name = "DialogForm" AndAlso f.AcceptButton IsNot Nothing Then
+                DirectCast(f.AcceptButton, Button).PerformClick()
             End If
         Next
     End Sub

@@ -127,7 +127,7 @@ Partial Public Class CallerScreenClass
             If WinningNumbers.Contains(CurrentNumber) = False Then
                 'add to winners
                 WinningNumbers.Add(CurrentNumber, CurrentNumber)
-                If GameStoppedNumbers.Contains(CurrentNumber) Then GameStoppedNumbers.Remove(CurrentNumber)
+                If GameStoppedNumbers.Contains(CurrentNumber) Then GameStoppedNumbers.Remove(CStr(CurrentNumber))
             End If
 
             '---------  cache scoring code start ---------------

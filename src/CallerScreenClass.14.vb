@@ -47,6 +47,8 @@ Partial Public Class CallerScreenClass
                 Dim TicketIndex As Integer = 1
                 Dim NumberBeenCalledCalledIndex As Integer = Nothing
                 Dim IsLateClaim As Boolean = False
+                ' The cells are text, "" for an empty one, so the current number is compared as text.
+                Dim CurrentNumber As String = CStr(PublicVariablesModule.CurrentNumber)
 
                 Dim pColumn1 As Integer = Nothing
                 Dim pColumn2 As Integer = Nothing

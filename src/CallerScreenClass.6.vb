@@ -316,7 +316,7 @@ Partial Public Class CallerScreenClass
                                         aryFi = di.GetFiles()
                                         For Each fi In aryFi
 
-                                            inputBuffer1 = New IO.StreamReader(PathToUsers90NumberTicketData & "/" & fi.Name).ReadToEnd
+                                            inputBuffer1 = IO.File.ReadAllText(PathToUsers90NumberTicketData & "/" & fi.Name)
 
                                             'Interpret fields in buffer
                                             Dim j As Integer
@@ -580,7 +580,7 @@ Partial Public Class CallerScreenClass
 
                                         For Each fi In aryFi
 
-                                            inputBuffer1 = New IO.StreamReader(PathToUsers80NumberTicketData & "/" & fi.Name).ReadToEnd
+                                            inputBuffer1 = IO.File.ReadAllText(PathToUsers80NumberTicketData & "/" & fi.Name)
 
                                             'Interpret fields in buffer
                                             Dim j As Integer

@@ -23,12 +23,6 @@ Public Class ClaimTests
     Private Shared Sub Start(BingoType As String, GameType As String, Optional Lowest As String = "", Optional Highest As String = "")
         Settings.UseBlower = True
         Session.Reset()
-        ' The test host's folder is not the program's, where the main window reads BingoLingo.txt.
-        If BingoLingoCollection.Count = 0 Then
-            For Each Phrase In File.ReadAllLines(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "BingoLingo.txt"))
-                BingoLingoCollection.Add(Phrase)
-            Next
-        End If
         Session.AddGame(BingoType, GameType, Settings.strWhite, Lowest, Highest)
         Session.Main().CallBingoButton.PerformClick()
         UiThread.Wait(300)

@@ -438,7 +438,7 @@ Public Class MainForm
     Private Sub SetupWizardButton_Click(sender As Object, e As EventArgs) Handles SetupWizardButton.Click
         ' The wizard's Exit shows the tab control again.
         MainTabControl.Visible = False
-        SetupWizard.Show()
+        SetupWizard.Show(Me)
     End Sub
 
     Private Sub WhatsNewButton_Click(sender As Object, e As EventArgs) Handles WhatsNewButton.Click
@@ -509,11 +509,11 @@ Public Class MainForm
 #Region "Scanners and the remote control"
 
     Private Sub CameraScannerButton_Click(sender As Object, e As EventArgs) Handles CameraScannerButton.Click
-        ScanWindow.Show()
+        ScanWindow.Show(Me)
     End Sub
 
     Private Sub HandheldScannerButton_Click(sender As Object, e As EventArgs) Handles HandheldScannerButton.Click
-        HandheldScannerForm.Show()
+        HandheldScannerForm.Show(Me)
     End Sub
 
     ''' <summary>

@@ -91,13 +91,12 @@ Public Class MainForm
     ''' number, two serial ranges and the prize money.
     ''' </summary>
     Private Sub AddSessionManagerRow(Cells() As String, Editing As Boolean)
-        Dim Row As Integer = SessionManagerTableLayoutPanel.Controls.Count \ SessionManagerColumns
+        Dim Row As Integer = SessionManagerRows
         Dim RowControls As New List(Of Control)
 
         RowControls.Add(New Label With {.Text = CStr(Row + 1), .AutoSize = True, .Anchor = AnchorStyles.Left})
-        Dim BingoTypeComboBox As New ComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList}
-        BingoTypeComboBox.Items.AddRange(BingoTypesArray)
-        Dim GameTypeComboBox As New ComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList}
+        Dim BingoTypeComboBox As ComboBox = RowComboBox(BingoTypesArray, Nothing)
+        Dim GameTypeComboBox As ComboBox = RowComboBox({}, Nothing)
         AddHandler BingoTypeComboBox.SelectedIndexChanged, Sub()
                                                                GameTypeComboBox.Items.Clear()
                                                                If BingoTypeComboBox.Text = strQuick Then
@@ -111,16 +110,7 @@ Public Class MainForm
                                                            End Sub
         BingoTypeComboBox.SelectedItem = Cells(0)
         GameTypeComboBox.SelectedItem = Cells(1)
-        RowControls.Add(BingoTypeComboBox)
-        RowControls.Add(GameTypeComboBox)
-        Dim ColourComboBox As New ComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList}
-        ColourComboBox.Items.AddRange(TicketColoursStringArray)
-        ColourComboBox.SelectedItem = Cells(2)
-        RowControls.Add(ColourComboBox)
-        Dim SnowballComboBox As New ComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList}
-        SnowballComboBox.Items.AddRange({strYes, strNo})
-        SnowballComboBox.SelectedItem = Cells(3)
-        RowControls.Add(SnowballComboBox)
+        RowControls.AddRange({BingoTypeComboBox, GameTypeComboBox, RowComboBox(TicketColoursStringArray, Cells(2)), RowComboBox({strYes, strNo}, Cells(3))})
         For Cell As Integer = 4 To 8
             RowControls.Add(New TextBox With {.Text = Cells(Cell)})
         Next
@@ -143,6 +133,25 @@ Public Class MainForm
         SetRowEditing(Row, Editing)
         UpdateSessionManagerControlsCollection()
     End Sub
+
+    ''' <summary>
+    ''' A row's drop-down list of Items, with Selected chosen.
+    ''' </summary>
+    Private Function RowComboBox(Items() As String, Selected As String) As ComboBox
+        Dim List As New ComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList}
+        List.Items.AddRange(Items)
+        List.SelectedItem = Selected
+        Return List
+    End Function
+
+    ''' <summary>
+    ''' One row a game, 13 controls a row.
+    ''' </summary>
+    Private ReadOnly Property SessionManagerRows As Integer
+        Get
+            Return SessionManagerTableLayoutPanel.Controls.Count \ SessionManagerColumns
+        End Get
+    End Property
 
     Private Sub EditButton_Click(sender As Object, e As EventArgs)
         Try
@@ -168,7 +177,7 @@ Public Class MainForm
     ''' </summary>
     Private Sub ShowAddGameButton()
         Dim AnyRowEditing As Boolean = False
-        For Row As Integer = 0 To SessionManagerTableLayoutPanel.Controls.Count \ SessionManagerColumns - 1
+        For Row As Integer = 0 To SessionManagerRows - 1
             If SessionManagerTableLayoutPanel.GetControlFromPosition(11, Row).Text = strDone Then AnyRowEditing = True
         Next
         If AnyRowEditing Then
@@ -181,7 +190,7 @@ Public Class MainForm
     Private Sub RemoveButton_Click(sender As Object, e As EventArgs)
         Try
             Dim RemovedRow As Integer = SessionManagerTableLayoutPanel.GetRow(DirectCast(sender, Control))
-            Dim Rows As Integer = SessionManagerTableLayoutPanel.Controls.Count \ SessionManagerColumns
+            Dim Rows As Integer = SessionManagerRows
             For Column As Integer = 0 To SessionManagerColumns - 1
                 Dim RemovedControl As Control = SessionManagerTableLayoutPanel.GetControlFromPosition(Column, RemovedRow)
                 SessionManagerTableLayoutPanel.Controls.Remove(RemovedControl)
@@ -207,7 +216,7 @@ Public Class MainForm
     ''' </summary>
     Private Sub UpdateSessionManagerControlsCollection()
         SessionManagerControlsCollection.Clear()
-        For Row As Integer = 0 To SessionManagerTableLayoutPanel.Controls.Count \ SessionManagerColumns - 1
+        For Row As Integer = 0 To SessionManagerRows - 1
             For Column As Integer = 0 To SessionManagerColumns - 1
                 SessionManagerControlsCollection.Add(SessionManagerTableLayoutPanel.GetControlFromPosition(Column, Row))
             Next
@@ -274,7 +283,7 @@ Public Class MainForm
             GetPrizeMoneyStrings(RowText(10), intNumberOfPatternsSelected, RowText(4))
         End If
 
-        SessionManagerNumberOfGames = SessionManagerTableLayoutPanel.Controls.Count \ SessionManagerColumns
+        SessionManagerNumberOfGames = SessionManagerRows
         CacheGameNumberString = CStr(SessionManagerGameNumber)
         SessionManagerTableLayoutPanel.GetControlFromPosition(11, Row).Visible = False
         SessionManagerTableLayoutPanel.GetControlFromPosition(12, Row).Visible = False

@@ -343,13 +343,6 @@ Partial Public Class CallerScreenClass
                 End If
             End If
 
-            ' Catches the call that just took the last number. It exits before the history ribbon
-            ' and WriteLog below, so that final number is not appended to the ribbon.
-            If AllAvailableNumbers.Count < 1 Then
-                AllCalled()
-                Exit Sub
-            End If
-
             With HistoryRibbonRichTextBox
                 ' Move to the end and reset colour, background and font, so the appended text does
                 ' not inherit formatting from earlier text.
@@ -372,6 +365,13 @@ Partial Public Class CallerScreenClass
             End With
 
             WriteLog("CallANumber", "", False, False, False)
+
+            ' Catches the call that just took the last number. That number is shown in the history
+            ' ribbon and logged above, and then the game ends.
+            If AllAvailableNumbers.Count < 1 Then
+                AllCalled()
+                Exit Sub
+            End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, "CallANumber", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try

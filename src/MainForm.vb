@@ -8,6 +8,8 @@ Public Class MainForm
 
     Private Sub MainForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
+            ' Seeds Rnd() once, so each start calls the numbers and chooses the voices afresh.
+            Randomize()
 
             Me.Icon = My.Resources.DalreLioIcon
 

@@ -1,4 +1,5 @@
 Imports System.IO
+Imports System.Reflection
 Imports DalreLio
 Imports DalreLio.PublicVariablesModule
 
@@ -78,6 +79,29 @@ Public Class SessionManagerTests
                          Assert.Equal("1", Session.Cell(0, 0).Text)
                          Assert.Equal(GameModesModule.strQuick, Session.Cell(0, 1).Text)
                          Assert.Same(Session.Cell(0, 1), SessionManagerControlsCollection(2))
+                     End Sub)
+    End Sub
+
+    ' A quick White Line Only game has 20 numbers: all of them are logged, the last one too,
+    ' and then the game ends.
+    <Fact>
+    Public Sub CallingOutThePoolLogsEveryNumberThenEndsTheGame()
+        UiThread.Run(Sub()
+                         Session.Reset()
+                         Session.AddGame(GameModesModule.strQuick, GameModesModule.strQuickGame_WhiteLineOnly, Settings.strWhite)
+                         Session.Main().CallBingoButton.PerformClick()
+                         UiThread.Wait(300)
+                         Const Hidden As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
+                         For Call_ = 1 To 20
+                             Session.Caller().StopDoubleClickTimer.Enabled = False
+                             GetType(CallerScreenClass).GetMethod("GenerateNumberFromMouseClick", Hidden).Invoke(Session.Caller(), Nothing)
+                         Next
+                         Dim Called = NumbersBeenCalled.Cast(Of Object).Select(Function(n) CStr(n)).ToList()
+                         Assert.Equal(Enumerable.Range(61, 20).Select(Function(n) CStr(n)), Called.OrderBy(Function(n) n))
+                         Dim Logged = File.ReadAllLines(PathToLogs & "\" & GetType(CallerScreenClass).GetField("LogFileNameString", Hidden).GetValue(Session.Caller()) & ".csv").Select(Function(Line) Line.Split(","c)).Where(Function(Cells) Cells.Length > 9 AndAlso IsNumeric(Cells(9).Trim(""""c))).Select(Function(Cells) Cells(9).Trim(""""c)).ToList()
+                         Assert.Equal(Called, Logged)
+                         Assert.EndsWith(", " & Called.Last(), Session.Caller().HistoryRibbonRichTextBox.Text)
+                         Assert.False(Session.Caller().AutomaticCallingButton.Visible)
                      End Sub)
     End Sub
 

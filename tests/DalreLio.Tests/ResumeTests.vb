@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports DalreLio
 Imports DalreLio.PublicVariablesModule
 
@@ -15,10 +14,7 @@ Public Class ResumeTests
                          UiThread.Wait(300)
                          Session.Click("NextGameButton_Click")
                          UiThread.Wait(300)
-                         For Call_ = 1 To 3
-                             Session.Caller().StopDoubleClickTimer.Enabled = False
-                             GetType(CallerScreenClass).GetMethod("GenerateNumberFromMouseClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Session.Caller(), Nothing)
-                         Next
+                         Session.ClickToCall(3)
                          Assert.Equal(3, TotalNumbersCalled)
                          Dim Called = NumbersBeenCalled.Cast(Of Object).Select(Function(n) CInt(n)).ToList()
                          Session.Reset()

@@ -49,6 +49,14 @@ Friend Module Session
         Return AllCallerScreens(0)
     End Function
 
+    ' Calls Count numbers as a click on the caller screen does, past its double-click guard.
+    Public Sub ClickToCall(Count As Integer)
+        For Call_ = 1 To Count
+            Caller().StopDoubleClickTimer.Enabled = False
+            GetType(CallerScreenClass).GetMethod("GenerateNumberFromMouseClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Caller(), Nothing)
+        Next
+    End Sub
+
     ' Calls a private handler of the caller screen, as its button would.
     Public Sub Click(HandlerName As String)
         GetType(CallerScreenClass).GetMethod(HandlerName, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(Caller(), {Caller(), EventArgs.Empty})

@@ -91,14 +91,10 @@ Public Class SessionManagerTests
                          Session.AddGame(GameModesModule.strQuick, GameModesModule.strQuickGame_WhiteLineOnly, Settings.strWhite)
                          Session.Main().CallBingoButton.PerformClick()
                          UiThread.Wait(300)
-                         Const Hidden As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
-                         For Call_ = 1 To 20
-                             Session.Caller().StopDoubleClickTimer.Enabled = False
-                             GetType(CallerScreenClass).GetMethod("GenerateNumberFromMouseClick", Hidden).Invoke(Session.Caller(), Nothing)
-                         Next
+                         Session.ClickToCall(20)
                          Dim Called = NumbersBeenCalled.Cast(Of Object).Select(Function(n) CStr(n)).ToList()
                          Assert.Equal(Enumerable.Range(61, 20).Select(Function(n) CStr(n)), Called.OrderBy(Function(n) n))
-                         Dim Logged = File.ReadAllLines(PathToLogs & "\" & GetType(CallerScreenClass).GetField("LogFileNameString", Hidden).GetValue(Session.Caller()) & ".csv").Select(Function(Line) Line.Split(","c)).Where(Function(Cells) Cells.Length > 9 AndAlso IsNumeric(Cells(9).Trim(""""c))).Select(Function(Cells) Cells(9).Trim(""""c)).ToList()
+                         Dim Logged = File.ReadAllLines(PathToLogs & "\" & GetType(CallerScreenClass).GetField("LogFileNameString", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(Session.Caller()) & ".csv").Select(Function(Line) Line.Split(","c)).Where(Function(Cells) Cells.Length > 9 AndAlso IsNumeric(Cells(9).Trim(""""c))).Select(Function(Cells) Cells(9).Trim(""""c)).ToList()
                          Assert.Equal(Called, Logged)
                          Assert.EndsWith(", " & Called.Last(), Session.Caller().HistoryRibbonRichTextBox.Text)
                          Assert.False(Session.Caller().AutomaticCallingButton.Visible)

@@ -335,10 +335,10 @@ Partial Public Class CallerScreenClass
                                     ' Set form background back colour to selected colour
                                     CS.BackColor = ColorPaletteDialog.Color
 
-                                End If
+                                    ' Assign background colour to the screen's variable
+                                    CS.Screen_BackColor = ColorPaletteDialog.Color
 
-                                ' Assign background colour to the screen's variable
-                                CS.Screen_BackColor = ColorPaletteDialog.Color
+                                End If
                             Next
 
                             ' Record changed colour to settings

@@ -24,6 +24,10 @@ Partial Public Class CallerScreenClass
 
                 Dim WinningLine_Pen As Pen = New Pen(System.Drawing.Color.White, 4)
 
+                Dim DefaultBrushWinner As SolidBrush = BigBrushWinner
+                Dim DefaultBrushLoser As SolidBrush = BigBrushLoser
+                Dim DefaultLine_Pen As Pen = WinningLine_Pen
+
                 Dim X As Integer
                 Dim Loop1 As Integer
 
@@ -184,12 +188,17 @@ Partial Public Class CallerScreenClass
 
                 End If
 
+                If BigBrushWinner IsNot DefaultBrushWinner Then DefaultBrushWinner.Dispose()
+                If BigBrushLoser IsNot DefaultBrushLoser Then DefaultBrushLoser.Dispose()
+                If WinningLine_Pen IsNot DefaultLine_Pen Then DefaultLine_Pen.Dispose()
+
 
 
                 ' A new Graphics is opened on the bitmap every tick and disposed at the end of
                 ' this screen's pass. All drawing below lands in TicketBitmap, not directly on the
                 ' label.
                 ThisCallerScreenClass.TicketGraphics = Graphics.FromImage(ThisCallerScreenClass.TicketBitmap)
+                Try
 
 
 
@@ -997,10 +1006,9 @@ Partial Public Class CallerScreenClass
                     Dim InnerLoop1Start As Byte
                     Dim InnerLoop1End As Byte
 
-                    ' XAtLoop2End is a Byte and holds only 0 to 255. A margin or column position
-                    ' outside that range throws OverflowException at the assignment. The handler
-                    ' below then catches it, and the rest of that tick is skipped.
-                    Dim XAtLoop2End As Byte
+                    ' XAtLoop2End holds the X position where each later pass restarts, which can
+                    ' be any margin or column position on the label.
+                    Dim XAtLoop2End As Integer
 
                     Dim NextRowIncrement As Byte
 
@@ -1604,13 +1612,16 @@ Partial Public Class CallerScreenClass
                 ' Invalidate only queues a repaint. The drawing already sits in the bitmap, so
                 ' disposing the Graphics straight afterwards loses nothing.
                 ThisCallerScreenClass.TicketLabel.Invalidate()
+                Finally
                 ' The Graphics is released every tick because a new one is created at the start of
                 ' the next.
                 ThisCallerScreenClass.TicketGraphics.Dispose()
 
-                ' The banner brush is created anew each tick and is not disposed here.
+                ' The banner brush is created anew each tick and is disposed here with the others.
                 BigBrushWinner.Dispose()
+                BigBrushLoser.Dispose()
                 WinningLine_Pen.Dispose()
+                End Try
 
             Next ThisCallerScreenClass
 

@@ -227,7 +227,7 @@ Partial Public Class CallerScreenClass
                 If (My.Settings.UseRegularDefaultLayout = True And My.Settings.PlayingRegularBingo = True) Or
                    (My.Settings.UseQuickDefaultLayout = True And My.Settings.PlayingRegularBingo = False) Then
                     If Me.ClientSize.Width = 800 Then
-                        FalseCallButton.Left = Me.Left + FlashBoardBorderWidth
+                        FalseCallButton.Left = Me.ClientRectangle.Left + FlashBoardBorderWidth
                         ' The buttons sit side by side with a 10-pixel gap. With FalseCallButton
                         ' at x and width w, GoodCallButton goes at x + w + 10.
                         GoodCallButton.Left = FalseCallButton.Left + FalseCallButton.Width + FlashBoardBorderWidth

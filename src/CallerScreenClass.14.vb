@@ -25,6 +25,8 @@ Partial Public Class CallerScreenClass
                 ' its mark. A new brush is made for each screen and disposed at the end of that
                 ' pass.
                 Dim ThisNumberTransp As New SolidBrush(Color.FromArgb(128, Color.Red))
+                Dim CellPen As New Pen(Color.Black, window.LineThickness)
+                Dim ResultBoxBrush As New SolidBrush(Color.FromArgb(255, 255, 125))
 
                 Dim CountRows As Integer = Nothing
                 Dim CountColumns1 As Integer = Nothing
@@ -119,7 +121,7 @@ Partial Public Class CallerScreenClass
                     For Rows As Integer = 1 To 3
                         For Columns As Integer = 1 To 9
 
-                            window.TicketGraphics.DrawRectangle(New Pen(Color.Black, window.LineThickness), x, y, window.TicketCellWidth, window.TicketCellHeight)
+                            window.TicketGraphics.DrawRectangle(CellPen, x, y, window.TicketCellWidth, window.TicketCellHeight)
                             ' Cell text comes from the first screen's ticket data at the same
                             ' TicketIndex, whichever window is being drawn.
                             window.Cell_String = AllCallerScreens(0).ThisTicketData(TicketIndex)
@@ -1200,7 +1202,7 @@ Partial Public Class CallerScreenClass
                     If WinningPattern = 0 Then
                         ' The light-yellow box is sized from LoserString_SizeF. The text is drawn
                         ' 1 px lower so it sits inside the black border.
-                        window.TicketGraphics.FillRectangle(New SolidBrush(Color.FromArgb(255, 255, 125)), window.FalseXpos, window.GoodFalseYpos, window.LoserString_SizeF.Width, window.LoserString_SizeF.Height)
+                        window.TicketGraphics.FillRectangle(ResultBoxBrush, window.FalseXpos, window.GoodFalseYpos, window.LoserString_SizeF.Width, window.LoserString_SizeF.Height)
                         window.TicketGraphics.DrawRectangle(Pens.Black, window.FalseXpos, window.GoodFalseYpos, window.LoserString_SizeF.Width, window.LoserString_SizeF.Height)
                         window.TicketGraphics.DrawString(My.Settings.strFalseClaim, window.TicketLabelGoodFalse_Font, Brushes.Black, window.FalseXpos, window.GoodFalseYpos + 1)
                         ' Buttons and logging are handled only on the primary screen, so the other
@@ -1229,7 +1231,7 @@ Partial Public Class CallerScreenClass
                         ' winner.
                         If WinningPattern = 7 Then
                             If My.Settings.SnowballGame = True And TotalNumbersCalled <= My.Settings.RegularSnowballNumber Then
-                                window.TicketGraphics.FillRectangle(New SolidBrush(Color.FromArgb(255, 255, 125)), window.SnowballTextXpos, window.SnowballTextYpos, window.SnowballString_SizeF.Width, window.SnowballString_SizeF.Height)
+                                window.TicketGraphics.FillRectangle(ResultBoxBrush, window.SnowballTextXpos, window.SnowballTextYpos, window.SnowballString_SizeF.Width, window.SnowballString_SizeF.Height)
                                 window.TicketGraphics.DrawRectangle(Pens.Black, window.SnowballTextXpos, window.SnowballTextYpos, window.SnowballString_SizeF.Width, window.SnowballString_SizeF.Height)
                                 window.TicketGraphics.DrawString(My.Settings.strYouveWonTheSnowball, window.SnowballText_Font, Brushes.Black, window.SnowballTextXpos, window.SnowballTextYpos + 1)
                                 If window.isPrimaryScreen = True AndAlso My.Settings.PlaySnowballWonWav = True Then
@@ -1241,7 +1243,7 @@ Partial Public Class CallerScreenClass
                                     End If
                                 End If
                             Else
-                                window.TicketGraphics.FillRectangle(New SolidBrush(Color.FromArgb(255, 255, 125)), window.GoodXpos, window.GoodFalseYpos, window.Winnerstring_SizeF.Width, window.Winnerstring_SizeF.Height)
+                                window.TicketGraphics.FillRectangle(ResultBoxBrush, window.GoodXpos, window.GoodFalseYpos, window.Winnerstring_SizeF.Width, window.Winnerstring_SizeF.Height)
                                 window.TicketGraphics.DrawRectangle(Pens.Black, window.GoodXpos, window.GoodFalseYpos, window.Winnerstring_SizeF.Width, window.Winnerstring_SizeF.Height)
                                 window.TicketGraphics.DrawString(My.Settings.strWeHaveAWinner, window.TicketLabelGoodFalse_Font, Brushes.Black, window.GoodXpos, window.GoodFalseYpos + 1)
 
@@ -1272,7 +1274,7 @@ Partial Public Class CallerScreenClass
                                 End If
                             End If
                         Else
-                            window.TicketGraphics.FillRectangle(New SolidBrush(Color.FromArgb(255, 255, 125)), window.GoodXpos, window.GoodFalseYpos, window.Winnerstring_SizeF.Width, window.Winnerstring_SizeF.Height)
+                            window.TicketGraphics.FillRectangle(ResultBoxBrush, window.GoodXpos, window.GoodFalseYpos, window.Winnerstring_SizeF.Width, window.Winnerstring_SizeF.Height)
                             window.TicketGraphics.DrawRectangle(Pens.Black, window.GoodXpos, window.GoodFalseYpos, window.Winnerstring_SizeF.Width, window.Winnerstring_SizeF.Height)
                             window.TicketGraphics.DrawString(My.Settings.strWeHaveAWinner, window.TicketLabelGoodFalse_Font, Brushes.Black, window.GoodXpos, window.GoodFalseYpos + 1)
                             If window.isPrimaryScreen = True Then
@@ -1355,7 +1357,7 @@ Partial Public Class CallerScreenClass
                             ElseIf Columns = 4 Then
                                 CurrentColour = Brushes.White
                             End If
-                            window.TicketGraphics.DrawRectangle(New Pen(Color.Black, window.LineThickness), x, y, window.TicketCellWidth, window.TicketCellHeight)
+                            window.TicketGraphics.DrawRectangle(CellPen, x, y, window.TicketCellWidth, window.TicketCellHeight)
                             ' The coloured block is inset by Differential on every side, so the
                             ' black cell outline stays visible around it.
                             window.TicketGraphics.FillRectangle(CurrentColour, x + Differential, y + Differential, window.TicketCellWidth - (2 * Differential), window.TicketCellHeight - (2 * Differential))
@@ -2036,7 +2038,7 @@ Partial Public Class CallerScreenClass
                     End Select
 
                     If WinningPattern = 0 Then
-                        window.TicketGraphics.FillRectangle(New SolidBrush(Color.FromArgb(255, 255, 125)), window.FalseXpos, window.GoodFalseYpos, window.LoserString_SizeF.Width, window.LoserString_SizeF.Height)
+                        window.TicketGraphics.FillRectangle(ResultBoxBrush, window.FalseXpos, window.GoodFalseYpos, window.LoserString_SizeF.Width, window.LoserString_SizeF.Height)
                         window.TicketGraphics.DrawRectangle(Pens.Black, window.FalseXpos, window.GoodFalseYpos, window.LoserString_SizeF.Width, window.LoserString_SizeF.Height)
                         window.TicketGraphics.DrawString(My.Settings.strFalseClaim, window.TicketLabelGoodFalse_Font, Brushes.Black, window.FalseXpos, window.GoodFalseYpos + 1)
                         If window.isPrimaryScreen = True Then
@@ -2063,7 +2065,7 @@ Partial Public Class CallerScreenClass
                         ' RegularSnowballNumber.
                         If WinningPattern = 35 Or WinningPattern = 7 Then
                             If My.Settings.SnowballGame = True And TotalNumbersCalled <= My.Settings.QuickSnowballNumber Then
-                                window.TicketGraphics.FillRectangle(New SolidBrush(Color.FromArgb(255, 255, 125)), window.SnowballTextXpos, window.SnowballTextYpos, window.SnowballString_SizeF.Width, window.SnowballString_SizeF.Height)
+                                window.TicketGraphics.FillRectangle(ResultBoxBrush, window.SnowballTextXpos, window.SnowballTextYpos, window.SnowballString_SizeF.Width, window.SnowballString_SizeF.Height)
                                 window.TicketGraphics.DrawRectangle(Pens.Black, window.SnowballTextXpos, window.SnowballTextYpos, window.SnowballString_SizeF.Width, window.SnowballString_SizeF.Height)
                                 window.TicketGraphics.DrawString(My.Settings.strYouveWonTheSnowball, window.SnowballText_Font, Brushes.Black, window.SnowballTextXpos, window.SnowballTextYpos + 1)
                                 If window.isPrimaryScreen = True AndAlso My.Settings.PlaySnowballWonWav = True Then
@@ -2072,7 +2074,7 @@ Partial Public Class CallerScreenClass
                                     End If
                                 End If
                             Else
-                                window.TicketGraphics.FillRectangle(New SolidBrush(Color.FromArgb(255, 255, 125)), window.GoodXpos, window.GoodFalseYpos, window.Winnerstring_SizeF.Width, window.Winnerstring_SizeF.Height)
+                                window.TicketGraphics.FillRectangle(ResultBoxBrush, window.GoodXpos, window.GoodFalseYpos, window.Winnerstring_SizeF.Width, window.Winnerstring_SizeF.Height)
                                 window.TicketGraphics.DrawRectangle(Pens.Black, window.GoodXpos, window.GoodFalseYpos, window.Winnerstring_SizeF.Width, window.Winnerstring_SizeF.Height)
                                 window.TicketGraphics.DrawString(My.Settings.strWeHaveAWinner, window.TicketLabelGoodFalse_Font, Brushes.Black, window.GoodXpos, window.GoodFalseYpos + 1)
                             End If
@@ -2098,7 +2100,7 @@ Partial Public Class CallerScreenClass
                             window.Flash = Color.White
                             AllCallerScreens(0).WinningLineFlashTimer.Enabled = True
                         Else
-                            window.TicketGraphics.FillRectangle(New SolidBrush(Color.FromArgb(255, 255, 125)), window.GoodXpos, window.GoodFalseYpos, window.Winnerstring_SizeF.Width, window.Winnerstring_SizeF.Height)
+                            window.TicketGraphics.FillRectangle(ResultBoxBrush, window.GoodXpos, window.GoodFalseYpos, window.Winnerstring_SizeF.Width, window.Winnerstring_SizeF.Height)
                             window.TicketGraphics.DrawRectangle(Pens.Black, window.GoodXpos, window.GoodFalseYpos, window.Winnerstring_SizeF.Width, window.Winnerstring_SizeF.Height)
                             window.TicketGraphics.DrawString(My.Settings.strWeHaveAWinner, window.TicketLabelGoodFalse_Font, Brushes.Black, window.GoodXpos, window.GoodFalseYpos + 1)
 
@@ -2142,6 +2144,8 @@ Partial Public Class CallerScreenClass
                 ' call. Invalidate then makes the label repaint from the updated bitmap.
                 window.TicketGraphics.Dispose()
                 ThisNumberTransp.Dispose()
+                CellPen.Dispose()
+                ResultBoxBrush.Dispose()
                 ' The repaint is queued per screen, so each label shows its own bitmap after the
                 ' loop.
                 window.TicketLabel.Invalidate()

@@ -289,6 +289,7 @@ Partial Public Class CallerScreenClass
                         Next Counter_2
                         My.Settings.PrimaryScreen_FlashBoardBackground_Colour = ColorPaletteDialog.Color
                         If My.Settings.SetSameColours Then
+                            My.Settings.SecondaryScreen_FlashBoardBackground_Colour = ColorPaletteDialog.Color
                             For Each Additional_Screen As CallerScreenClass In AllCallerScreens
                                 If Additional_Screen.isPrimaryScreen = False Then
                                     For Counter_2 = 1 To 90

@@ -347,7 +347,7 @@ Partial Public Class CallerScreenClass
             For Each callerscreen As CallerScreenClass In AllCallerScreens
                 With callerscreen
 
-                    If .CurrentCalledNumber_FlashingColor = CurrentCalledNumber_BackColor Then
+                    If .CurrentCalledNumber_FlashingColor = .CurrentCalledNumber_BackColor Then
                         .CurrentCalledNumber_FlashingColor = .CurrentCalledNumber_ForeColor
                     Else
                         .CurrentCalledNumber_FlashingColor = .CurrentCalledNumber_BackColor
@@ -466,6 +466,7 @@ Partial Public Class CallerScreenClass
                 e.Graphics.DrawEllipse(Ellipse1Pen, EllipseTopCorner.X, EllipseTopCorner.Y,
                                        CInt(textsize.Width * EllipseWidthProportionOfText),
                                        CInt(textsize.Height * EllipseHeightProportionOfText))
+                Ellipse1Pen.Dispose()
             End If
 
             'Draw the current called number text
@@ -490,6 +491,8 @@ Partial Public Class CallerScreenClass
                     e.Graphics.DrawString(parentcallerscreen.CurrentCalledNumberLabel.Tag.ToString(), parentcallerscreen.CurrentCalledNumberLabel.Font, brush, CType(CurrentNoLabelPoint, PointF), StringFormat.GenericTypographic)
                 End If
             End If
+            brush.Dispose()
+            Gradientbrush.Dispose()
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, "CurrentNumberLabel_Paint", MessageBoxButtons.OK, MessageBoxIcon.Information)

@@ -50,7 +50,9 @@ Partial Public Class CallerScreenClass
                     End If
                     ' Bold is added to the screen's own board font style, so the current number
                     ' stays bold in both colours.
-                    .LabelToUpdate.Font = New Font(.LabelToUpdate.Font, CType(.BingoBoardPanelControlsFontStyle Or FontStyle.Bold, FontStyle))
+                    If .LabelToUpdate.Font.Style <> CType(.BingoBoardPanelControlsFontStyle Or FontStyle.Bold, FontStyle) Then
+                        .LabelToUpdate.Font = New Font(.LabelToUpdate.Font, CType(.BingoBoardPanelControlsFontStyle Or FontStyle.Bold, FontStyle))
+                    End If
                     .LabelToUpdate.ForeColor = .FlashingGridColour
                 End With
             Next
@@ -73,6 +75,8 @@ Partial Public Class CallerScreenClass
             ' "" and "23". Element 1 is the number text used both for the lookup and for drawing.
             Dim sSplit() As String = Split(ctlName, "FlashBoard", , CompareMethod.Binary)
 
+            FontToDraw.Dispose()
+            BrushToWriteWith.Dispose()
             ' AllAvailableNumbers is keyed by the number as a string, and numbers are removed from
             ' it when called, so being present means not yet called.
             If AllAvailableNumbers.Contains(sSplit(1)) Then 'Then its a number that has not been called
@@ -104,6 +108,8 @@ Partial Public Class CallerScreenClass
             PointToStartDrawing.X = CInt(CDbl((ctlCallerScreenTBD.FlashBoardPanel.Controls(1).Width - SizeOfStringToDraw.Width) / 2))
             PointToStartDrawing.Y = CInt(CDbl((ctlCallerScreenTBD.FlashBoardPanel.Controls(1).Height - SizeOfStringToDraw.Height) / 2))
             e.Graphics.DrawString(sSplit(1), FontToDraw, BrushToWriteWith, PointToStartDrawing, StringFormat.GenericTypographic)
+            FontToDraw.Dispose()
+            BrushToWriteWith.Dispose()
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, "FlashBoard_Paint", MessageBoxButtons.OK, MessageBoxIcon.Stop)

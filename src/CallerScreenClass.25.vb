@@ -106,7 +106,7 @@ Partial Public Class CallerScreenClass
 
                         For i As Byte = 0 To 3
                             If ThisTicket80.RedLineCellNumbers(i) = theCurrentNumber Then
-                                If Not ThisTicket80.WhichCellsMarkedOnRedLine(i) Then 'only do this the first time we encounter it
+                                If ThisTicket80.WhichCellsMarkedOnRedLine(i) <> AddingNewNumber Then 'only do this when the mark changes
                                     If AddingNewNumber Then
                                         EditedTicket.WhichCellsMarkedOnRedLine(i) = True
                                         EditedTicket.HowManyCellsMarkedOnRedLine += 1

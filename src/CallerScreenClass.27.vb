@@ -543,7 +543,7 @@ Partial Public Class CallerScreenClass
                             ' FawnResultsPanel is skipped before anything else is done to it, so
                             ' it gets no mouse or paint handlers and its minimum size stays as it
                             ' was.
-                            If ctrl Is FawnResultsPanel Then Continue For ' Skip the FawnResultsPanel as it is not visible
+                            If ctrl Is .FawnResultsPanel Then Continue For ' Skip the FawnResultsPanel as it is not visible
                             AddHandler ctrl.MouseDown, AddressOf Ctrl_MouseDown
                             AddHandler ctrl.MouseMove, AddressOf Ctrl_MouseMove
                             AddHandler ctrl.MouseUp, AddressOf Ctrl_MouseUp

@@ -117,9 +117,6 @@ LayoutEditorControlPanelGroupBox.ClientSize.Height - LayoutEditorInformationText
 
 
             LayoutEditorControlPanelGroupBox.Size = LayoutEditorControlPanel_WindowSize
-            LayoutEditorInformationTextBox.Size = New Size(
-                    LayoutEditorControlPanelGroupBox.ClientSize.Width - LayoutEditorInformationTextBox.Margin.Horizontal,
-LayoutEditorControlPanelGroupBox.ClientSize.Height - LayoutEditorInformationTextBox.Margin.Bottom - 50)
             LayoutEditorControlPanelGroupBox.BringToFront()
 
             With LayoutEditorControlPanelGroupBox
@@ -138,6 +135,9 @@ LayoutEditorControlPanelGroupBox.ClientSize.Height - LayoutEditorInformationText
                     .Top = .Parent.ClientRectangle.Bottom - .Height
                 End If
             End With
+            LayoutEditorInformationTextBox.Size = New Size(
+                    LayoutEditorControlPanelGroupBox.ClientSize.Width - LayoutEditorInformationTextBox.Margin.Horizontal,
+LayoutEditorControlPanelGroupBox.ClientSize.Height - LayoutEditorInformationTextBox.Margin.Bottom - 50)
 
             LayoutEditorInformationTextBox.Text = EditorInstructionsString
         Catch ex As Exception

@@ -107,10 +107,9 @@ Partial Public Class CallerScreenClass
             ' Launch the savefiledialog control
             If LayoutEditorSaveFileDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
                 If LayoutEditorSaveFileDialog.FileName <> "" Then
-                    Dim LayoutRawFileName() As String = Split(LayoutEditorSaveFileDialog.FileName.Replace("/", "\"), "\")
                     ' Folder and extension are dropped, for example "C:\Layouts\Hall.rbl" gives
-                    ' "Hall". Only the text before the first dot is kept.
-                    EditorLastFileNameUsed = Split(LayoutRawFileName(LayoutRawFileName.Length - 1), ".")(0)
+                    ' "Hall". Only the last extension is dropped.
+                    EditorLastFileNameUsed = IO.Path.GetFileNameWithoutExtension(LayoutEditorSaveFileDialog.FileName)
                     LayoutEditorControlPanelGroupBox.Text = EditorControlPanelText & " - (Layout Name " & EditorLastFileNameUsed & ")"
                     ' False overwrites any existing file rather than appending to it.
                     My.Computer.FileSystem.WriteAllText(LayoutEditorSaveFileDialog.FileName, sLayoutWrite, False)
@@ -125,14 +124,14 @@ Partial Public Class CallerScreenClass
                         Dim DefaultRadioButton As New RadioButton
                         DefaultRadioButton = (My.Forms.MainForm.RegularLayoutsPanel.Controls(EditorLastFileNameUsed & ".rbl"))
                         ' Checking the radio button makes the saved file the current layout.
-                        DefaultRadioButton.Checked = True
+                        If DefaultRadioButton IsNot Nothing Then DefaultRadioButton.Checked = True
                     Else
                         My.Settings.UseQuickDefaultLayout = False
                         My.Forms.MainForm.GetQuickBingoLayouts()
 
                         Dim DefaultRadioButton As New RadioButton
                         DefaultRadioButton = (My.Forms.MainForm.QuickLayoutsPanel.Controls(EditorLastFileNameUsed & ".qbl"))
-                        DefaultRadioButton.Checked = True
+                        If DefaultRadioButton IsNot Nothing Then DefaultRadioButton.Checked = True
                     End If
                 End If
             End If

@@ -307,6 +307,7 @@ Partial Public Class CallerScreenClass
                                                     CInt(maximumNumberSize.Height * extraHeight))
                     e.Graphics.DrawEllipse(actualPen, actualBallLocation.X, actualBallLocation.Y, CInt(maximumNumberSize.Width * extraWidth),
                                                         CInt(maximumNumberSize.Height * extraHeight))
+                    actualPen.Dispose()
 
                 End If
 
@@ -314,6 +315,7 @@ Partial Public Class CallerScreenClass
 
             ' The number is drawn after the ball so it appears on top of it.
             e.Graphics.DrawString(callerScreen.PreviousNumberLabel.Tag.ToString(), callerScreen.PreviousNumberLabel.Font, goldB, actualNumberLocation, StringFormat.GenericTypographic)
+            goldB.Dispose()
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, "PreviousNumberLabel_Paint", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)

@@ -491,12 +491,12 @@ Partial Public Class CallerScreenClass
             ' Cancel current flashing, if any, and redraw to restore colouring so we don't see difference in when current
             ' number is shown and when it is recorded as the previous number.
 
-            For Each singleScreen In AllCallerScreens
-                If CurrentNumberFlasher.Enabled Then
-                    CurrentNumberFlasher.Enabled = False
+            If CurrentNumberFlasher.Enabled Then
+                CurrentNumberFlasher.Enabled = False
+                For Each singleScreen In AllCallerScreens
                     singleScreen.CurrentCalledNumberLabel.Invalidate()
-                End If
-            Next
+                Next
+            End If
             ' If flashboard hidden, make sure it is *no longer* hidden.
             For Each SC In AllCallerScreens
                 SC.FlashBoardPanel.Visible = SC.ShowFlashBoard

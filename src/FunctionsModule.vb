@@ -50,9 +50,9 @@ Module FunctionsModule
             End If
 
             If BingoType = BingoTypes.Quick Then
-                ' Assigning the Double to an Integer rounds to nearest, with halves going to even,
-                ' rather than truncating. A 1000-byte file gives 25 records.
-                Dim dblTemp As Double = ThisFile.Length / 40
+                ' Integer division drops any partial trailing record, so the Double holds a whole
+                ' number. A 1000-byte file gives 25 records.
+                Dim dblTemp As Double = ThisFile.Length \ 40
                 Dim intTemp As Integer = dblTemp
 
                 ' ReDim without Preserve throws away the rows from any earlier load.
@@ -73,7 +73,7 @@ Module FunctionsModule
                     User80NumberTicketsArray(i - 1, 2) = strTicketPatterns
                 Next
             Else
-                Dim dblTemp As Double = ThisFile.Length / 60
+                Dim dblTemp As Double = ThisFile.Length \ 60
                 Dim intTemp As Integer = dblTemp
 
                 ReDim User90NumberTicketsArray(intTemp - 1, 2)
@@ -95,6 +95,7 @@ Module FunctionsModule
             End If
             FileSystem.FileClose()
         Catch ex As Exception
+            FileSystem.FileClose()
             MessageBox.Show(ex.Message, "GetUserTickets", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Return 0
         End Try
@@ -485,6 +486,8 @@ Module FunctionsModule
     ''' </summary>
     Public Function CalculateFontSize(ByVal Width As Integer, ByVal Height As Integer, StringToCheck As String,
                                       FontToUse As FontFamily, FontStyleToUse As FontStyle, Optional DoubleCheck As Boolean = False) As Single
+        Dim bm As Bitmap = Nothing
+        Dim g As Graphics = Nothing
         Try
             'FontFamily could be from Font object by specifying _Font.FontFamily
             'this calculates the biggest font for the req;d area
@@ -492,26 +495,24 @@ Module FunctionsModule
             Dim intFontSize As Single = Height
 
             ' check we can make a Graphics on a temp Bitmap
-            Dim bm As New Bitmap(Width, Height, PixelFormat.Format24bppRgb)
-            Dim g As Graphics = Graphics.FromImage(bm)
+            bm = New Bitmap(Width, Height, PixelFormat.Format24bppRgb)
+            g = Graphics.FromImage(bm)
 
-            x.Height = TextRenderer.MeasureText(StringToCheck, New Font(FontToUse, intFontSize, FontStyleToUse, GraphicsUnit.Point), New Size(Width, Height)).Height
+            x.Height = MeasureTextInFont(StringToCheck, FontToUse, intFontSize, FontStyleToUse, New Size(Width, Height)).Height
             If x.Height > Height Then
                 Do
                     intFontSize -= 1
-                    x.Height = TextRenderer.MeasureText(StringToCheck, New Font(FontToUse, intFontSize, FontStyleToUse, GraphicsUnit.Point), New Size(Width, Height)).Height
+                    x.Height = MeasureTextInFont(StringToCheck, FontToUse, intFontSize, FontStyleToUse, New Size(Width, Height)).Height
                 Loop Until x.Height <= Height
             End If
 
             ' The measuring box is unbounded and GenericTypographic adds no padding, so this is
             ' the width of the text on one line.
-            x.Width = g.MeasureString(StringToCheck, New Font(FontToUse, intFontSize, FontStyleToUse, GraphicsUnit.Point),
-                                                                     New Drawing.SizeF(Integer.MaxValue, Integer.MaxValue), StringFormat.GenericTypographic).Width
+            x.Width = MeasureStringInFont(g, StringToCheck, FontToUse, intFontSize, FontStyleToUse).Width
             If x.Width > Width Then
                 Do
                     intFontSize -= 1
-                    x.Width = g.MeasureString(StringToCheck, New Font(FontToUse, intFontSize, FontStyleToUse, GraphicsUnit.Point),
-                                                                     New Drawing.SizeF(Integer.MaxValue, Integer.MaxValue), StringFormat.GenericTypographic).Width
+                    x.Width = MeasureStringInFont(g, StringToCheck, FontToUse, intFontSize, FontStyleToUse).Width
                 Loop Until x.Width <= Width
             End If
 
@@ -519,11 +520,11 @@ Module FunctionsModule
             g.Dispose()
 
             If DoubleCheck Then
-                x = TextRenderer.MeasureText(StringToCheck, New Font(FontToUse, intFontSize, FontStyleToUse, GraphicsUnit.Point), New Size(Width, Height))
+                x = MeasureTextInFont(StringToCheck, FontToUse, intFontSize, FontStyleToUse, New Size(Width, Height))
                 If x.Width > Width Or x.Height > Height Then 'sometimes the above algorithm doesn’t get it exactly right
                     Do
                         intFontSize -= 0.5 'decrement font size by half a point (NOTE: Font objects can only be a mupltiple of 0.5)
-                        x = TextRenderer.MeasureText(StringToCheck, New Font(FontToUse, intFontSize, FontStyleToUse, GraphicsUnit.Point), New Size(Width, Height))
+                        x = MeasureTextInFont(StringToCheck, FontToUse, intFontSize, FontStyleToUse, New Size(Width, Height))
                     Loop Until x.Width < Width And x.Height <= Height
                 End If
             End If
@@ -532,7 +533,24 @@ Module FunctionsModule
         Catch ex As Exception
             MessageBox.Show(ex.Message, "CalculateFontSize", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return 0
+        Finally
+            If g IsNot Nothing Then g.Dispose()
+            If bm IsNot Nothing Then bm.Dispose()
         End Try
+    End Function
+
+    Private Function MeasureTextInFont(ByVal StringToCheck As String, ByVal FontToUse As FontFamily, ByVal FontSize As Single,
+                                       ByVal FontStyleToUse As FontStyle, ByVal ProposedSize As Size) As Size
+        Using f As New Font(FontToUse, FontSize, FontStyleToUse, GraphicsUnit.Point)
+            Return TextRenderer.MeasureText(StringToCheck, f, ProposedSize)
+        End Using
+    End Function
+
+    Private Function MeasureStringInFont(ByVal g As Graphics, ByVal StringToCheck As String, ByVal FontToUse As FontFamily,
+                                         ByVal FontSize As Single, ByVal FontStyleToUse As FontStyle) As SizeF
+        Using f As New Font(FontToUse, FontSize, FontStyleToUse, GraphicsUnit.Point)
+            Return g.MeasureString(StringToCheck, f, New Drawing.SizeF(Integer.MaxValue, Integer.MaxValue), StringFormat.GenericTypographic)
+        End Using
     End Function
 
     Public Function CalculateButtonSize(ByVal StringToCheck As String, ByVal FontToUse As Font, Horiz_PaddingToUse As Integer, Vert_PaddingToUse As Integer) As Size

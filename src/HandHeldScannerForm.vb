@@ -54,7 +54,7 @@ Public Class HandheldScannerForm
     ''' </summary>
     Private Sub BarcodeDataTextBox_KeyUp(sender As Object, e As KeyEventArgs) Handles BarcodeDataTextBox.KeyUp
         Try
-            If e.KeyCode = Keys.Return Then
+            If e.KeyCode = Keys.Return AndAlso BarcodeDataTextBox.Text.Length > 0 Then
                 InstructionLabel.Text = "Processing..."
                 LastBarcodeString = BarcodeDataTextBox.Text
                 BarcodeDataTextBox.Enabled = False

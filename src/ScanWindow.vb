@@ -16,6 +16,9 @@ Public Class ScanWindow
                                     e As FormClosingEventArgs) Handles MyBase.FormClosing
         Try
 
+            WebCamTimer.Stop()
+            WebCamTimerOnOff.Stop()
+
             cam.Dispose()
 
         Catch ex As Exception
@@ -229,6 +232,10 @@ Public Class ScanWindow
                     bmp.Dispose()
 
                 End If
+
+            Else
+
+                bmp.Dispose()
 
             End If
 

@@ -52,9 +52,11 @@ Module SubsModule
             ' The port is closed first so that it raises no further events while the user is told.
             BlueToothSerialPort.Close()
             Dim MainFormControl As MainForm = My.Application.OpenForms("MainForm")
-            MainFormControl.Invoke(New UpdateTextBox(AddressOf MainFormControl.UpdateMessage), "Data error. " & MainForm.COMPortsComboBox.Text & " disconnected.")
-            MainForm.OpenComPortsButton.Enabled = True
-            MainForm.CloseComPortsButton.Enabled = False
+            MainFormControl.Invoke(New ProcessButtonClicks(Sub()
+                                                               MainFormControl.UpdateMessage("Data error. " & MainFormControl.COMPortsComboBox.Text & " disconnected.")
+                                                               MainFormControl.OpenComPortsButton.Enabled = True
+                                                               MainFormControl.CloseComPortsButton.Enabled = False
+                                                           End Sub))
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Bluetooth_DataError", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try

@@ -432,6 +432,7 @@ Partial Public Class CallerScreenClass
                         senderCaller.CurrentCalledNumber_ForeColor = ColorPaletteDialog.Color
 
                         If My.Settings.SetSameColours Then
+                            My.Settings.SecondaryScreen_FontColour = ColorPaletteDialog.Color
 
                             ' Loop thru all possible registered CallerScreens
                             For Each CS As CallerScreenClass In AllCallerScreens

@@ -292,20 +292,18 @@ Partial Public Class CallerScreenClass
                                     Dim aryFi As IO.FileInfo() = di.GetFiles()
                                     Dim fi As IO.FileInfo
                                     For Each fi In aryFi
-                                        totalLength = totalLength + fi.Length
+                                        totalLength = totalLength + fi.Length - fi.Length Mod 60
                                     Next
 
-                                    ' When the folder holds no bytes the array is not
+                                    ' When the folder holds no whole record the array is not
                                     ' re-dimensioned and keeps its current contents; only the
                                     ' offset below is set.
                                     If totalLength > 0 Then
 
-                                        ' The ticket count comes from file sizes in bytes, so each
-                                        ' file is expected to hold only whole 60-byte records. '/'
-                                        ' yields a Double that is rounded to an Integer bound.
-                                        ' 1,200 bytes gives 20 - 1 = 19, so 20 slots. 1,230 bytes
-                                        ' gives 20.5 - 1 = 19.5, which rounds to 20, so 21 slots
-                                        ' for 20 whole records.
+                                        ' The ticket count comes from file sizes in bytes, whole
+                                        ' 60-byte records only, so a part record at a file's end
+                                        ' is left out. 1,200 bytes gives 20 - 1 = 19, so 20 slots;
+                                        ' 1,230 bytes gives the same.
                                         ReDim AllTickets90Array(totalLength / 60 - 1)
 
                                         ' m is the next free slot across all files, so the files
@@ -320,11 +318,11 @@ Partial Public Class CallerScreenClass
 
                                             'Interpret fields in buffer
                                             Dim j As Integer
-                                            ' The per-file limit fi.Length / 60 is rounded to an
-                                            ' Integer in the same way as the bound above. j
+                                            ' The per-file limit fi.Length \ 60 counts whole
+                                            ' records in the same way as the bound above. j
                                             ' restarts at 1 for each file, so record offsets are
                                             ' relative to that file's text.
-                                            For j = 1 To fi.Length / 60
+                                            For j = 1 To fi.Length \ 60
 
                                                 Dim tempTicket As New Ticket90Structure
                                                 ReDim tempTicket.TopLineCellNumbers(0 To 8)
@@ -563,7 +561,7 @@ Partial Public Class CallerScreenClass
                                     Dim aryFi As IO.FileInfo() = di.GetFiles()
                                     Dim fi As IO.FileInfo
                                     For Each fi In aryFi
-                                        totalLength = totalLength + fi.Length
+                                        totalLength = totalLength + fi.Length - fi.Length Mod 40
                                     Next
 
                                     If totalLength > 0 Then
@@ -585,7 +583,7 @@ Partial Public Class CallerScreenClass
                                             'Interpret fields in buffer
                                             Dim j As Integer
 
-                                            For j = 1 To fi.Length / 40
+                                            For j = 1 To fi.Length \ 40
 
                                                 Dim tempTicket As New Ticket80Structure
                                                 ReDim tempTicket.RedLineCellNumbers(0 To 3)

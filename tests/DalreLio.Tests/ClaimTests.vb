@@ -117,10 +117,12 @@ Public Class ClaimTests
 
     ' A custom ticket (the user's file, records as the readers read them) in the game's serial
     ' range: the number that completes its line shows it among the winning tickets and claims
-    ' for it, and the check finds the same ticket in the file.
+    ' for it, and the check finds the same ticket in the file. A part record at the file's end
+    ' is left out.
     <Theory>
     <InlineData(True, "90 Number", "90NumberUserData1.dat", "C00007010023004500670089001224340056007800050000384900690090", "1,23,45,67,89", 1)>
     <InlineData(False, "80 Number", "80NumberUserData1.dat", "C800000701214161022242620323436304244464", "1,2,3,4", 33)>
+    <InlineData(False, "80 Number", "80NumberUserData1.dat", "C800000701214161022242620323436304244464C80000070121416102224", "1,2,3,4", 33)>
     Public Sub TheAutomaticVerificationClaimsForAWinningTicket(Regular As Boolean, Folder As String, Name As String, Record As String, Line As String, Pattern As Integer)
         Dim File = Path.Combine(Session.Storage, "Ticket Data", Folder, Name)
         Try
@@ -139,6 +141,10 @@ Public Class ClaimTests
                              CallNumbers(Numbers.Take(Numbers.Length - 1))
                              Assert.False(Session.Caller().SerialNoInputPanel.Visible)
                              Assert.Contains("Tickets needing 1 number = 1", DirectCast(Field("OneNumberLabel"), Label).Text)
+                             ' Undo takes the last number off the ticket again, and Redo puts it back.
+                             Session.Click("UndoButton_Click")
+                             Assert.Contains("Tickets needing 2 numbers = 1", DirectCast(Field("TwoNumbersLabel"), Label).Text)
+                             Session.Click("RedoButton_Click")
                              CallNumbers({Numbers.Last()})
                              Assert.Contains("Winning Tickets = 1" & vbNewLine & " - Serial Numbers (first 10):" & vbNewLine & "7", DirectCast(Field("WinningTicketsLabel"), Label).Text)
                              Assert.True(Session.Caller().SerialNoInputPanel.Visible)

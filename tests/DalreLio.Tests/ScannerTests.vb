@@ -38,8 +38,12 @@ Public Class ScannerTests
                          StartGame()
                          Session.Main().HandheldScannerButton.PerformClick()
                          Dim Form = DalreLio.My.MyProject.Forms.HandheldScannerForm
+                         Dim KeyUp = GetType(HandheldScannerForm).GetMethod("BarcodeDataTextBox_KeyUp", BindingFlags.Instance Or BindingFlags.NonPublic)
+                         ' Enter on the empty box leaves it ready for the scan.
+                         KeyUp.Invoke(Form, {Form.BarcodeDataTextBox, New KeyEventArgs(Keys.Return)})
+                         Assert.True(Form.BarcodeDataTextBox.Enabled)
                          Form.BarcodeDataTextBox.Text = "5012345001236"
-                         GetType(HandheldScannerForm).GetMethod("BarcodeDataTextBox_KeyUp", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Form, {Form.BarcodeDataTextBox, New KeyEventArgs(Keys.Return)})
+                         KeyUp.Invoke(Form, {Form.BarcodeDataTextBox, New KeyEventArgs(Keys.Return)})
                          Form.Close()
                          Assert.Equal("00123", Session.Caller().SerialNoInputTextbox.Text)
                          Assert.True(Session.Caller().TicketLabel.Visible)

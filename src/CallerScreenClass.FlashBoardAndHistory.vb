@@ -63,7 +63,7 @@ Partial Public Class CallerScreenClass
 
     Private Sub FlashBoard_Paint(sender As Object, e As System.Windows.Forms.PaintEventArgs)
         Try
-            Dim ctlPanelLabelTBD As Label = CType(CType(sender, Label), Label)
+            Dim ctlPanelLabelTBD As Label = CType(sender, Label)
             ' The label must sit directly in a Panel placed directly on the caller screen. Any
             ' other nesting makes this cast fail and the paint ends in the message box.
             Dim ctlCallerScreenTBD As CallerScreenClass = CType(CType(ctlPanelLabelTBD.Parent, Panel).Parent, CallerScreenClass)

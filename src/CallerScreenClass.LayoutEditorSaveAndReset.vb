@@ -121,17 +121,15 @@ Partial Public Class CallerScreenClass
                         ' exists before it is looked up by file name plus extension.
                         My.Forms.MainForm.GetRegularBingoLayouts()
 
-                        Dim DefaultRadioButton As New RadioButton
-                        DefaultRadioButton = (My.Forms.MainForm.RegularLayoutsPanel.Controls(EditorLastFileNameUsed & ".rbl"))
+                        Dim SavedLayoutRadioButton As RadioButton = My.Forms.MainForm.RegularLayoutsPanel.Controls(EditorLastFileNameUsed & ".rbl")
                         ' Checking the radio button makes the saved file the current layout.
-                        If DefaultRadioButton IsNot Nothing Then DefaultRadioButton.Checked = True
+                        If SavedLayoutRadioButton IsNot Nothing Then SavedLayoutRadioButton.Checked = True
                     Else
                         My.Settings.UseQuickDefaultLayout = False
                         My.Forms.MainForm.GetQuickBingoLayouts()
 
-                        Dim DefaultRadioButton As New RadioButton
-                        DefaultRadioButton = (My.Forms.MainForm.QuickLayoutsPanel.Controls(EditorLastFileNameUsed & ".qbl"))
-                        If DefaultRadioButton IsNot Nothing Then DefaultRadioButton.Checked = True
+                        Dim SavedLayoutRadioButton As RadioButton = My.Forms.MainForm.QuickLayoutsPanel.Controls(EditorLastFileNameUsed & ".qbl")
+                        If SavedLayoutRadioButton IsNot Nothing Then SavedLayoutRadioButton.Checked = True
                     End If
                 End If
             End If

@@ -50,17 +50,16 @@ Module FunctionsModule
             End If
 
             If BingoType = BingoTypes.Quick Then
-                ' Integer division drops any partial trailing record, so the Double holds a whole
-                ' number. A 1000-byte file gives 25 records.
-                Dim dblTemp As Double = ThisFile.Length \ 40
-                Dim intTemp As Integer = dblTemp
+                ' Integer division drops any partial trailing record. A 1000-byte file gives 25
+                ' records.
+                Dim RecordCount As Integer = ThisFile.Length \ 40
 
                 ' ReDim without Preserve throws away the rows from any earlier load.
-                ReDim User80NumberTicketsArray(intTemp - 1, 2)
+                ReDim User80NumberTicketsArray(RecordCount - 1, 2)
                 Dim i As Integer
                 Dim intTicketNo As String
                 Dim strTicketPatterns As String
-                For i = 1 To intTemp
+                For i = 1 To RecordCount
                     ' Seek positions are 1-based. A record is 40 bytes: the first 3 are skipped,
                     ' the ticket number is bytes 4-8 and the patterns are bytes 9-40. For record 1
                     ' this gives Seek 4, then Seek 9.
@@ -73,14 +72,13 @@ Module FunctionsModule
                     User80NumberTicketsArray(i - 1, 2) = strTicketPatterns
                 Next
             Else
-                Dim dblTemp As Double = ThisFile.Length \ 60
-                Dim intTemp As Integer = dblTemp
+                Dim RecordCount As Integer = ThisFile.Length \ 60
 
-                ReDim User90NumberTicketsArray(intTemp - 1, 2)
+                ReDim User90NumberTicketsArray(RecordCount - 1, 2)
                 Dim i As Integer
                 Dim intTicketNo As String
                 Dim strTicketPatterns As String
-                For i = 1 To intTemp
+                For i = 1 To RecordCount
                     ' A record is 60 bytes: the first byte is skipped, the ticket number is bytes
                     ' 2-6 and the patterns are bytes 7-60. For record 1 this gives Seek 2, then
                     ' Seek 7.

@@ -372,7 +372,7 @@ Partial Public Class CallerScreenClass
 
             Dim parentcallerscreen As CallerScreenClass = CType(CType(sender, Label).Parent, CallerScreenClass)
             ' Gets the width of the text 
-            Dim CurrentNumberLabebWidth As New SizeF With {
+            Dim CurrentNumberTextSize As New SizeF With {
         .Width = e.Graphics.MeasureString(parentcallerscreen.CurrentCalledNumberLabel.Tag.ToString(),
                                           parentcallerscreen.CurrentCalledNumberLabel.Font,
                                           New Size(Integer.MaxValue, Integer.MaxValue), StringFormat.GenericTypographic).Width
@@ -385,14 +385,14 @@ Partial Public Class CallerScreenClass
             ' X = (label width - text width) / 2. For example, a 400-wide label with 250-wide text
             ' gives X = 75. The width is measured with GenericTypographic to match the DrawString
             ' calls below.
-            CurrentNoLabelPoint.X = CInt((parentcallerscreen.CurrentCalledNumberLabel.Width - CurrentNumberLabebWidth.Width) / 2)
+            CurrentNoLabelPoint.X = CInt((parentcallerscreen.CurrentCalledNumberLabel.Width - CurrentNumberTextSize.Width) / 2)
             'gets the text height of the text
-            CurrentNumberLabebWidth.Height = TextRenderer.MeasureText(parentcallerscreen.CurrentCalledNumberLabel.Tag.ToString(), parentcallerscreen.CurrentCalledNumberLabel.Font, New Size(Integer.MaxValue, Integer.MaxValue)).Height
+            CurrentNumberTextSize.Height = TextRenderer.MeasureText(parentcallerscreen.CurrentCalledNumberLabel.Tag.ToString(), parentcallerscreen.CurrentCalledNumberLabel.Font, New Size(Integer.MaxValue, Integer.MaxValue)).Height
             'Setting the vertical point that the text is to be drawn at so that it appears in the centre of the Label
-            Dim AdjustTopBy As Integer = CInt(CurrentNumberLabebWidth.Height * 0.03)
+            Dim AdjustTopBy As Integer = CInt(CurrentNumberTextSize.Height * 0.03)
             ' Y = (label height - text height) / 2, less 3% of the text height. For example,
             ' height 300 and text 200 gives 50 - 6 = 44.
-            CurrentNoLabelPoint.Y = CInt((parentcallerscreen.CurrentCalledNumberLabel.Height - CurrentNumberLabebWidth.Height) / 2) - AdjustTopBy
+            CurrentNoLabelPoint.Y = CInt((parentcallerscreen.CurrentCalledNumberLabel.Height - CurrentNumberTextSize.Height) / 2) - AdjustTopBy
 
             'used to measure the size of the "88" string which is typically the largest
             Dim StringSize As Size = TextRenderer.MeasureText("88", parentcallerscreen.CurrentCalledNumberLabel.Font, New Size(Integer.MaxValue, Integer.MaxValue))

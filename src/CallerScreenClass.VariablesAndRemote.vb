@@ -233,13 +233,13 @@ Partial Public Class CallerScreenClass
             ' screen paint from its own tag and colours.
             callerScreen = CType(CType(sender, Label).Parent, CallerScreenClass)
 
-            Dim goldB As SolidBrush
+            Dim previousNumberBrush As SolidBrush
 
             ' If no previous-number colour has been set, the label's own ForeColor is used.
             If callerScreen.PreviousNumber_ForeColor = Color.Empty Then
-                goldB = New SolidBrush(callerScreen.PreviousNumberLabel.ForeColor)
+                previousNumberBrush = New SolidBrush(callerScreen.PreviousNumberLabel.ForeColor)
             Else
-                goldB = New SolidBrush(callerScreen.PreviousNumber_ForeColor)
+                previousNumberBrush = New SolidBrush(callerScreen.PreviousNumber_ForeColor)
 
             End If
 
@@ -314,8 +314,8 @@ Partial Public Class CallerScreenClass
             End If
 
             ' The number is drawn after the ball so it appears on top of it.
-            e.Graphics.DrawString(callerScreen.PreviousNumberLabel.Tag.ToString(), callerScreen.PreviousNumberLabel.Font, goldB, actualNumberLocation, StringFormat.GenericTypographic)
-            goldB.Dispose()
+            e.Graphics.DrawString(callerScreen.PreviousNumberLabel.Tag.ToString(), callerScreen.PreviousNumberLabel.Font, previousNumberBrush, actualNumberLocation, StringFormat.GenericTypographic)
+            previousNumberBrush.Dispose()
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, "PreviousNumberLabel_Paint", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)

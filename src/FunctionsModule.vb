@@ -514,9 +514,6 @@ Module FunctionsModule
                 Loop Until x.Width <= Width
             End If
 
-            bm.Dispose()
-            g.Dispose()
-
             If DoubleCheck Then
                 x = MeasureTextInFont(StringToCheck, FontToUse, intFontSize, FontStyleToUse, New Size(Width, Height))
                 If x.Width > Width Or x.Height > Height Then 'sometimes the above algorithm doesn’t get it exactly right

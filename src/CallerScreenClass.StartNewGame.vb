@@ -445,14 +445,9 @@ Partial Public Class CallerScreenClass
                                         tempTicket.HowManyCellsMarkedOnThirdLine = 0
                                         tempTicket.HowManyCellsMarkedOnBottomLine = 0
 
-                                        ' This reads the CurrentGameLabel of Me, not of the looped
-                                        ' Caller. The new game's pattern is written to
-                                        ' .CurrentGameLabel.Tag only further down, so unless Me
-                                        ' was already handled earlier in this loop the test sees
-                                        ' the tag as it was before that assignment. If the tag is
-                                        ' Nothing, ToString throws and the Catch below ends the
-                                        ' setup.
-                                        If CurrentGameLabel.Tag.ToString = My.Settings.strRedLineFullHouseFreeSquare Or CurrentGameLabel.Tag.ToString = My.Settings.strFullHouseFreeSquare Then
+                                        ' The free square follows the new game's type. The game
+                                        ' label's tag is set for the new game only further down.
+                                        If My.Settings.GameType = GameTypes.RedLineFullHouseFreeSquare Or My.Settings.GameType = GameTypes.FullHouseFreeSquareOnly Then
                                             'Cover the red line free square...
 
                                             tempTicket.HowManyCellsMarkedOnRedLine += 1
@@ -532,9 +527,8 @@ Partial Public Class CallerScreenClass
                                         tempTicket.HowManyCellsMarkedOnThirdLine = 0
                                         tempTicket.HowManyCellsMarkedOnBottomLine = 0
 
-                                        ' Same free-square rule and the same read of Me's game
-                                        ' label as for the 38-character tickets.
-                                        If CurrentGameLabel.Tag.ToString = My.Settings.strRedLineFullHouseFreeSquare Or CurrentGameLabel.Tag.ToString = My.Settings.strFullHouseFreeSquare Then
+                                        ' Same free-square rule as for the 38-character tickets.
+                                        If My.Settings.GameType = GameTypes.RedLineFullHouseFreeSquare Or My.Settings.GameType = GameTypes.FullHouseFreeSquareOnly Then
                                             'Cover the red line free square...
 
                                             tempTicket.HowManyCellsMarkedOnRedLine += 1
@@ -627,7 +621,7 @@ Partial Public Class CallerScreenClass
                                                 tempTicket.HowManyCellsMarkedOnThirdLine = 0
                                                 tempTicket.HowManyCellsMarkedOnBottomLine = 0
 
-                                                If CurrentGameLabel.Tag.ToString = My.Settings.strRedLineFullHouseFreeSquare Or CurrentGameLabel.Tag.ToString = My.Settings.strFullHouseFreeSquare Then
+                                                If My.Settings.GameType = GameTypes.RedLineFullHouseFreeSquare Or My.Settings.GameType = GameTypes.FullHouseFreeSquareOnly Then
 
                                                     tempTicket.HowManyCellsMarkedOnRedLine += 1
                                                     tempTicket.HowManyCellsMarkedOnTopLine += 1

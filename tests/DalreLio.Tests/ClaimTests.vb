@@ -157,6 +157,25 @@ Public Class ClaimTests
         End Try
     End Sub
 
+    ' In a free-square game after another game, the free square counts in the automatic
+    ' verification: the rest of the red line makes the ticket a winner.
+    <Fact>
+    Public Sub TheNextGamesFreeSquareCountsInTheAutomaticVerification()
+        UiThread.Run(Sub()
+                         Settings.TicketType_QuickBingo = 2
+                         Settings.UseBlower = True
+                         Session.Reset()
+                         Session.AddGame(GameModesModule.strQuick, GameModesModule.strQuickGame_WhiteLineOnly, Settings.strWhite)
+                         Session.AddGame(GameModesModule.strQuick, GameModesModule.strQuickGame_RedLineFreeSquareFullHouse, Settings.strWhite, "25", "25")
+                         Session.Main().CallBingoButton.PerformClick()
+                         UiThread.Wait(300)
+                         Session.Click("NextGameButton_Click")
+                         UiThread.Wait(300)
+                         CallNumbers(Cells("_80NumberETData", 25).Where(Function(n, i) i Mod 4 = 0).Skip(1))
+                         Assert.Contains("Winning Tickets = 1" & vbNewLine & " - Serial Numbers (first 10):" & vbNewLine & "25", DirectCast(Field("WinningTicketsLabel"), Label).Text)
+                     End Sub)
+    End Sub
+
     <Fact>
     Public Sub AnEmptyZeroUnknownOrNonNumericSerialIsRefused()
         UiThread.Run(Sub()

@@ -2325,7 +2325,7 @@ Partial Public Class CallerScreenClass
                     TicketColourTextLabel.ForeColor = My.Settings.SecondaryScreen_TicketColourText_FontColour
                     GameNumberTextLabel.ForeColor = My.Settings.SecondaryScreen_GameNumberText_FontColour
                     FlashBoardPanel.BackColor = Color.Transparent
-                    FlashingGridColour = My.Settings.PrimaryScreen_FlashBoardNotCalled_Colour_RegularBingo         'ready for when we start calling numbers.
+                    FlashingGridColour = My.Settings.SecondaryScreen_FlashBoardNotCalled_Colour_RegularBingo         'ready for when we start calling numbers.
 
                     Me.BackColor = My.Settings.SecondaryScreen_Background_Colour
                     ' The picture is cleared first, so a window with the picture option off shows
@@ -2369,7 +2369,7 @@ Partial Public Class CallerScreenClass
                     TicketColourTextLabel.ForeColor = My.Settings.PrimaryScreen_TicketColourText_FontColour
                     GameNumberTextLabel.ForeColor = My.Settings.PrimaryScreen_GameNumberText_FontColour
                     FlashBoardPanel.BackColor = Color.Transparent
-                    FlashingGridColour = My.Settings.SecondaryScreen_FlashBoardNotCalled_Colour_RegularBingo         'ready for when we start calling numbers.
+                    FlashingGridColour = My.Settings.PrimaryScreen_FlashBoardNotCalled_Colour_RegularBingo         'ready for when we start calling numbers.
 
                     Me.BackColor = My.Settings.PrimaryScreen_Background_Colour
                     If My.Settings.PrimaryScreen_BackgroundImage_Style = 1 Then

@@ -2344,13 +2344,10 @@ Partial Public Class CallerScreenClass
                     End If
                     If My.Settings.UseBackgroundPictureCaller2 Then
                         If My.Settings.SecondaryScreen_PathToBackground <> "" Then
-                            ' Bitmap.FromFile throws if this path no longer names a readable
-                            ' image. The catch at the end then stops the constructor here. This
-                            ' secondary window then gets no flashboard layout choice, no
-                            ' SetupBingoScreen_DefaultLayout call, no visibility changes and no
-                            ' ResumeLayout. The file stays open for as long as the loaded image is
-                            ' in use.
-                            Me.BackgroundImage = Bitmap.FromFile(My.Settings.SecondaryScreen_PathToBackground)
+                            ' A path that no longer names a readable image gives the built-in
+                            ' Background picture. The file stays open for as long as the loaded
+                            ' image is in use.
+                            Me.BackgroundImage = GetBackgroundPicture(My.Settings.SecondaryScreen_PathToBackground)
                         Else
                             ' An empty path uses the built-in Background resource rather than a
                             ' file.
@@ -2383,11 +2380,9 @@ Partial Public Class CallerScreenClass
                     End If
                     If My.Settings.UseBackgroundPictureCaller1 Then
                         If My.Settings.PrimaryScreen_PathToBackground <> "" Then
-                            ' The same rule applies as for the secondary picture. A missing or
-                            ' unreadable file throws, and everything after this point in the
-                            ' constructor is skipped for this window. The image keeps its file
-                            ' open while in use.
-                            Me.BackgroundImage = Bitmap.FromFile(My.Settings.PrimaryScreen_PathToBackground)
+                            ' The same rule applies as for the secondary picture. The image keeps
+                            ' its file open while in use.
+                            Me.BackgroundImage = GetBackgroundPicture(My.Settings.PrimaryScreen_PathToBackground)
                         Else
                             Me.BackgroundImage = My.Resources.Background
                         End If

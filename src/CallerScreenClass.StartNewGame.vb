@@ -83,11 +83,11 @@ Partial Public Class CallerScreenClass
                         .UseBackgroundPicture = My.Settings.UseBackgroundPictureCaller1
                         If .UseBackgroundPicture = True Then
                             If My.Settings.PrimaryScreen_PathToBackground <> "" Then
-                                ' A non-empty path is loaded from disk, and Image.FromFile throws
-                                ' if the file is missing or unreadable as an image, ending the
-                                ' setup in the Catch. GDI+ keeps the file open while the image is
-                                ' in use. An empty path uses the built-in background resource.
-                                .BackgroundImage = Image.FromFile(My.Settings.PrimaryScreen_PathToBackground)
+                                ' A non-empty path is loaded from disk; a file that is missing or
+                                ' unreadable as an image gives the built-in background resource.
+                                ' GDI+ keeps the file open while the image is in use. An empty
+                                ' path uses the built-in background resource.
+                                .BackgroundImage = GetBackgroundPicture(My.Settings.PrimaryScreen_PathToBackground)
                             Else
                                 .BackgroundImage = My.Resources.Background
                             End If
@@ -839,7 +839,7 @@ Partial Public Class CallerScreenClass
                             .UseBackgroundPicture = My.Settings.UseBackgroundPictureCaller1
                             If .UseBackgroundPicture = True Then
                                 If My.Settings.PrimaryScreen_PathToBackground <> "" Then
-                                    .BackgroundImage = Image.FromFile(My.Settings.PrimaryScreen_PathToBackground)
+                                    .BackgroundImage = GetBackgroundPicture(My.Settings.PrimaryScreen_PathToBackground)
                                 Else
                                     .BackgroundImage = My.Resources.Background
                                 End If
@@ -885,7 +885,7 @@ Partial Public Class CallerScreenClass
                             .UseBackgroundPicture = My.Settings.UseBackgroundPictureCaller2
                             If .UseBackgroundPicture = True Then
                                 If My.Settings.SecondaryScreen_PathToBackground <> "" Then
-                                    .BackgroundImage = Image.FromFile(My.Settings.SecondaryScreen_PathToBackground)
+                                    .BackgroundImage = GetBackgroundPicture(My.Settings.SecondaryScreen_PathToBackground)
                                 Else
                                     .BackgroundImage = My.Resources.Background
                                 End If

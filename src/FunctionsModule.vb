@@ -429,6 +429,18 @@ Module FunctionsModule
     End Function
 
     ''' <summary>
+    ''' The picture in the file at this path. A missing file, or one that holds no image, gives
+    ''' the built-in Background picture, as an empty path does, so the caller's setup goes on.
+    ''' </summary>
+    Public Function GetBackgroundPicture(ByVal PathToPicture As String) As Image
+        Try
+            Return Image.FromFile(PathToPicture)
+        Catch ex As Exception
+            Return My.Resources.Background
+        End Try
+    End Function
+
+    ''' <summary>
     ''' The first setting name that matches wins. White has no branch, so both white and unknown
     ''' names give Transparent.
     ''' </summary>

@@ -63,6 +63,25 @@ Public Class OptionsAndLayoutsTests
                      End Sub)
     End Sub
 
+    ' A background picture file that is gone gives the built-in picture, and the game starts.
+    <Fact>
+    Public Sub AMissingBackgroundPictureGivesTheBuiltInOne()
+        UiThread.Run(Sub()
+                         Session.Reset()
+                         Settings.PrimaryScreen_PathToBackground = Path.Combine(Session.Storage, "Gone.png")
+                         Try
+                             UiThread.MessageBoxCaptions.Clear()
+                             Session.AddGame(GameModesModule.strRegular, GameModesModule.strRegularGame_FullHouseOnly, Settings.strWhite)
+                             Session.Main().CallBingoButton.PerformClick()
+                             UiThread.Wait(300)
+                             Assert.Empty(UiThread.MessageBoxCaptions)
+                             Assert.NotNull(Session.Caller().BackgroundImage)
+                         Finally
+                             Settings.PrimaryScreen_PathToBackground = ""
+                         End Try
+                     End Sub)
+    End Sub
+
     <Fact>
     Public Sub FlyerPageHoldsTheTicketsOfTheSerialsItNames()
         Dim PdfFolder = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")

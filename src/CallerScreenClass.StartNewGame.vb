@@ -83,10 +83,10 @@ Partial Public Class CallerScreenClass
                         .UseBackgroundPicture = My.Settings.UseBackgroundPictureCaller1
                         If .UseBackgroundPicture = True Then
                             If My.Settings.PrimaryScreen_PathToBackground <> "" Then
-                                ' A non-empty path is loaded from disk; a file that is missing or
-                                ' unreadable as an image gives the built-in background resource.
-                                ' GDI+ keeps the file open while the image is in use. An empty
-                                ' path uses the built-in background resource.
+                                ' A non-empty path is loaded from disk, and GDI+ keeps the file
+                                ' open while the image is in use. A file that is missing or
+                                ' unreadable as an image, like an empty path, gives the built-in
+                                ' background resource.
                                 .BackgroundImage = GetBackgroundPicture(My.Settings.PrimaryScreen_PathToBackground)
                             Else
                                 .BackgroundImage = My.Resources.Background
